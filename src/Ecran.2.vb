@@ -1,0 +1,4 @@
+Partial Class Ecran
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class Ecran
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tempo As System.Windows.Forms.Timer
+    Friend WithEvents BarreMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents MenuNouveau As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuOuvrir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuFusion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuEnreg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuRechRemp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuEnvoi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuInfos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuImprim As ToolStripMenuItem
+    Friend WithEvents MenuListe As ToolStripMenuItem
+    Friend WithEvents MenuAide As ToolStripMenuItem
+    Friend WithEvents MenuQuitter As ToolStripMenuItem
+    Friend WithEvents MenuPrenom As ToolStripMenuItem
+    Friend WithEvents MenuPrenomA As ToolStripMenuItem
+    Friend WithEvents MenuPrenomB As ToolStripMenuItem
+    Friend WithEvents MenuPrenomD As ToolStripMenuItem
+    Friend WithEvents MenuPrenomE As ToolStripMenuItem
+    Friend WithEvents MenuPrenomF As ToolStripMenuItem
+    Friend WithEvents MenuPrenomG As ToolStripMenuItem
+    Friend WithEvents MenuPrenomH As ToolStripMenuItem
+    Friend WithEvents MenuPrenomI As ToolStripMenuItem
+    Friend WithEvents MenuPrenomJ As ToolStripMenuItem
+    Friend WithEvents MenuPrenomK As ToolStripMenuItem
+    Friend WithEvents MenuPrenomL As ToolStripMenuItem
+    Friend WithEvents MenuPrenomM As ToolStripMenuItem
+    Friend WithEvents MenuPrenomO As ToolStripMenuItem
+    Friend WithEvents MenuPrenomP As ToolStripMenuItem
+    Friend WithEvents MenuPrenomQ As ToolStripMenuItem
+    Friend WithEvents MenuPrenomR As ToolStripMenuItem
+    Friend WithEvents MenuPrenomS As ToolStripMenuItem
+    Friend WithEvents MenuPrenomT As ToolStripMenuItem
+    Friend WithEvents MenuPrenomU As ToolStripMenuItem
+    Friend WithEvents MenuPrenomW As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajA As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajB As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajD As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajE As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajF As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajG As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajH As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajI As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajJ As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajK As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajL As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajM As ToolStripMenuItem
+End Class

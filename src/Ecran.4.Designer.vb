@@ -1,0 +1,49 @@
+Partial Class Ecran
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuPrenomMajN As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajO As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajP As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajQ As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajR As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajS As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajT As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajU As ToolStripMenuItem
+    Friend WithEvents MenuPrenomMajW As ToolStripMenuItem
+    Friend WithEvents CadreActe As GroupBox
+    Friend WithEvents BoutonAjout As Button
+    Friend WithEvents BoutonDupliquer As Button
+    Friend WithEvents LabelActeNum As Label
+    Friend WithEvents BoutonVa1 As Button
+    Friend WithEvents BoutonPrec As Button
+    Friend WithEvents NumAct As TextBox
+    Friend WithEvents BoutonSuiv As Button
+    Friend WithEvents BoutonVaDernier As Button
+    Friend WithEvents LabelActeDate As Label
+    Friend WithEvents DateActe As TextBox
+    Friend WithEvents LabelActeNote As Label
+    Friend WithEvents BoutonSuppr As Button
+    Friend WithEvents CadrePers1 As GroupBox
+    Friend WithEvents LabelPers1Nom As Label
+    Friend WithEvents Nom1 As ComboBox
+    Friend WithEvents LabelPers1Prenoms As Label
+    Friend WithEvents Prenoms1 As ComboBox
+    Friend WithEvents LabelPers1Age As Label
+    Friend WithEvents Age1 As TextBox
+    Friend WithEvents LabelAgeCalc1 As Label
+    Friend WithEvents LabelSexe As Label
+    Friend WithEvents Sexe As TextBox
+    Friend WithEvents LabelPers1Prof As Label
+    Friend WithEvents Prof1 As ComboBox
+    Friend WithEvents Note1 As TextBox
+    Friend WithEvents LabelPers1DatNai As Label
+    Friend WithEvents DateNais1 As TextBox
+    Friend WithEvents LabelPers1LieuOri As Label
+    Friend WithEvents LieuOri1 As ComboBox
+    Friend WithEvents LabelVeuv1 As Label
+    Friend WithEvents NoteVeuv1 As TextBox
+    Friend WithEvents LabelPere1 As Label
+    Friend WithEvents PrenPere1 As ComboBox
+    Friend WithEvents LabelNomParents1 As Label
+    Friend WithEvents NomMere1 As ComboBox
+End Class
