@@ -48,7 +48,7 @@ Partial Friend Class Ecran
             W.Write("{\rtf1\ansi{\fonttbl{\f0\froman\fcharset0 Arial;}}{\stylesheet{\fs20\snext0 Normal;}{\s15\tqc\tx4536\tqr\tx9072\fs20\sbasedon0 \snext15 header;}")
             W.Write("{\s16\tqc\tx4536\tqr\tx9072\fs20\sbasedon0 \snext16 footer;}{\*\cs17 \additive \sbasedon0 page number;}}")
             W.Write("{\info{\title " & TabActes(0).Sujet.Prenoms & "}{\author " & My.Application.Info.ProductName & "}")
-            W.Write("{\creatim\yr" & Year(Now) & "\mo" & Month(Now) & "\dy" & Day(Now) & "\hr" & Hour(Now) & "\min" & Minute(Now) & "}}")
+            W.Write("{\creatim\yr" & Year(Now) & "\mo" & Month(Now) & "\dy" & Microsoft.VisualBasic.Day(Now) & "\hr" & Hour(Now) & "\min" & Minute(Now) & "}}")
             ' Sizes are in twips. 11906 x 16838 is A4 (11906 / 1440 × 25.4 ≈ 210 mm), and 567
             ' twips is 1 cm.
             W.Write("\paperw11906\paperh16838\margl567\margr567\margt850\margb964\gutter567")

@@ -81,7 +81,7 @@ Module Modul
     Friend texteVide As String = ""
     Friend espace As String = " "
     Friend slash As String = "/"
-    Friend antislash As String = "\"
+    Friend antislash As String = Path.DirectorySeparatorChar
     Friend texteZero As String = "0"
     Friend texte2Zeros As String = "00"
     Friend texte4Zeros As String = "0000"
@@ -1700,7 +1700,7 @@ pb:
         ' 1er acte du fichier uniquement
 
         texteFichier = UCase(Mid(source, InStrRev(antislash + source, antislash), 1))
-        typ = Switch(texteFichier = "N", 1, texteFichier = "D", 3, True, 2)
+        typ = Microsoft.VisualBasic.Switch(texteFichier = "N", 1, texteFichier = "D", 3, True, 2)
         ' Builds the header record. For files not starting with A, Sujet.Nom is the upper-case
         ' file name without extension. Sujet.Prenoms is the Commune entry whose last five
         ' characters equal the rest of that name, minus those characters and the space before
