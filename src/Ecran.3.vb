@@ -103,10 +103,10 @@ Partial Friend Class Ecran
     End Sub
 
     Friend Sub MenuNouveau_Click(sender As Object, e As EventArgs) Handles MenuNouveau.Click
-        ' With MenuEnreg enabled, the new file is started in a separate instance with /NEW and
+        ' With MenuEnreg enabled, the new file is started in a separate instance with NEW and
         ' this window is left unchanged.
         If MenuEnreg.Enabled Then
-            LanceFichier(My.Application.Info.AssemblyName & ".exe", "/NEW", True, False)
+            LanceFichier(My.Application.Info.AssemblyName & ".exe", "NEW", True, False)
             Exit Sub
         End If
         TabActes.Add(New ActeType)

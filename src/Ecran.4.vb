@@ -27,16 +27,16 @@ Partial Friend Class Ecran
                     If File.Exists(nomFichier2) Then
                         nomFichier = Strings.Left(nomFichier2, Len(nomFichier2) - 4) & "_bak" & Strings.Right(nomFichier2, 4)
                         ligne = Strings.Left(nomFichier, Len(nomFichier) - 4) & "2" & Strings.Right(nomFichier, 4)
-                        If Len(Dir(ligne, FileAttribute.Normal)) > 0 Then
-                            Try
+                        Try
+                            If Len(Dir(nomFichier, FileAttribute.Normal)) > 0 Then
                                 File.Delete(ligne)
                                 File.Copy(nomFichier, ligne)
                                 File.Delete(nomFichier)
-                                File.Copy(nomFichier2, nomFichier)
-                            Catch ex As Exception
-                                MessageBox.Show("Une erreur système est survenue pendant l'archivage de la version précédente du fichier." & vbCrLf & vbCrLf & ex.Message, "Erreur système", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-                            End Try
-                        End If
+                            End If
+                            File.Copy(nomFichier2, nomFichier)
+                        Catch ex As Exception
+                            MessageBox.Show("Une erreur système est survenue pendant l'archivage de la version précédente du fichier." & vbCrLf & vbCrLf & ex.Message, "Erreur système", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                        End Try
                         If InStr(nomFichier2, "_bak", CompareMethod.Text) > 0 Then
                             nomFichier2 = Replace(nomFichier2, "_bak", texteVide, , -1, CompareMethod.Text)
                             nomFichier2 = InputBox("Vous voulez enregistrer un fichier de sauvegarde (contenant _bak), veuillez corriger le nom du fichier :", "Sauvegarde", nomFichier2)

@@ -1221,6 +1221,7 @@ DossierErreur:
         End With
         With Ecran
             .MenuEnregAuto.Text = optionMenuActive & Mid(.MenuEnregAuto.Text, 2)
+            .Tempo.Enabled = EnregAutoEnabled()
             .MenuImprTablEp.Text = optionMenuActive & Mid(.MenuImprTablEp.Text, 2)
             .ComboTri.Text = .ComboTri.Items.Item(0).ToString
 

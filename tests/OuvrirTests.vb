@@ -1,7 +1,7 @@
 ''' <summary>Open, merge, and a save read back: Ecran.MenuOuvrir_Click through its callers.</summary>
 Public Class OuvrirTests
 
-    Private Shared Function Infos() As Func(Of Form, Boolean)
+    Private Shared Function Infos() As Ui.Reponse
         Return Ui.Bouton(DialogResult.OK, "Informations")
     End Function
 

@@ -6,6 +6,7 @@
 Friend Module Programme
 
     Friend Fenetre As Global.ZENRAZO.Ecran
+    Friend Accueil As Global.ZENRAZO.Accueil
     Friend AuDemarrage As List(Of String)
     Friend ReadOnly Donnees As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Programme).Assembly.Location), "data")
 
@@ -16,15 +17,10 @@ Friend Module Programme
                    Global.ZENRAZO.My.MySettings.Default.Save()
                    Fenetre = Global.ZENRAZO.My.MyProject.Forms.Ecran
                    Fenetre.Show()
+                   Accueil = Global.ZENRAZO.My.MyProject.Forms.Accueil
                End Sub, Bouton(DialogResult.Cancel, "mise à jour"), Bouton(DialogResult.OK, "Erreur de syntaxe"))
         AuDemarrage = New List(Of String)(Vus)
     End Sub
-
-    Friend ReadOnly Property Accueil As Global.ZENRAZO.Accueil
-        Get
-            Return Global.ZENRAZO.My.MyProject.Forms.Accueil
-        End Get
-    End Property
 
     ''' <summary>Closes any register, as the program does before a new one, in a folder of its own.</summary>
     Friend Function Vierge() As String
@@ -40,6 +36,33 @@ Friend Module Programme
         Dim chemin = IO.Path.Combine(dossier, nom)
         IO.File.Copy(IO.Path.Combine(Donnees, nom), chemin)
         Return chemin
+    End Function
+
+    ''' <summary>Calls one of Ecran's event handlers by name, as its event does.</summary>
+    Friend Sub Gere(nom As String, sender As Object, Optional e As EventArgs = Nothing)
+        GetType(Global.ZENRAZO.Ecran).GetMethod(nom, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(Fenetre, {sender, If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>Types the text key by key through the field's KeyPress handler, then leaves it.</summary>
+    Friend Sub Tape(champ As Control, texte As String, touche As String, Optional sortie As String = Nothing)
+        For Each c In texte
+            Dim e As New KeyPressEventArgs(c)
+            Gere(touche, champ, e)
+            If e.KeyChar <> vbNullChar Then champ.Text &= e.KeyChar
+            If TypeOf champ Is ComboBox Then CType(champ, ComboBox).SelectionStart = champ.Text.Length
+        Next
+        If sortie IsNot Nothing Then Gere(sortie, champ)
+    End Sub
+
+    ''' <summary>A new register through Nouveau and the Accueil dialog; gives a folder for its files.</summary>
+    Friend Function Nouveau(type As Integer, commune As String) As String
+        Dim dossier = Vierge()
+        Ui.Run(Sub() Fenetre.MenuNouveau.PerformClick(), Ui.Avec("Informations", Sub(f)
+                                                                                   Accueil.TypeActe.SelectedIndex = type
+                                                                                   Accueil.Commune.SelectedItem = commune
+                                                                                   Accueil.BoutonOK.PerformClick()
+                                                                               End Sub))
+        Return dossier
     End Function
 
 End Module
