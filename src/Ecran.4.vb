@@ -313,6 +313,7 @@ Partial Friend Class Ecran
             With ListActes.Liste
                 .BeginUpdate()
                 .Items.Clear()
+                .Sorted = True
                 Select Case ComboTri.SelectedIndex
                     Case 0
                         boucle = 1
@@ -351,6 +352,9 @@ Partial Friend Class Ecran
                     .BringToFront()
                     modifFichier = True
                 End If
+                ' Mono sorts the list again each time an item is replaced: it stays in key order
+                ' while the keys give way to the display text.
+                .Sorted = False
                 boucle = 0
                 Do While boucle < .Items.Count
                     n = CInt(Val(Strings.Right(.Items(boucle).ToString, 5)))

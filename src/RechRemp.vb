@@ -44,7 +44,7 @@ Friend Class RechRemp
         Dim option_parcoursVeuvage As Boolean = OptionVeuvage.Checked
 
         Dim NomRech As String = TextRech.Text
-        Dim PhonRech As String = Phonetique(NomRech)
+        Dim PhonRech As String = Phonetique((NomRech))
 
         ' Without this check, InStr returns 1 for an empty search string and every record would be
         ' listed. In the replace, Contains("") is True for every field.
@@ -67,6 +67,7 @@ Friend Class RechRemp
         With ListActes.Liste
             .BeginUpdate()
             .Items.Clear()
+            .Sorted = True
 
             ' Starts at 1, so TabActes(0) is never searched.
             For boucle = 1 To TabActes.Count - 1
@@ -198,6 +199,9 @@ Friend Class RechRemp
             ' max is taken once. The items are rewritten in place and never added or removed here,
             ' so the count does not change.
             Dim max As Integer = .Items.Count - 1
+            ' Mono sorts the list again each time an item is replaced: it stays in key order while
+            ' the keys give way to the display text.
+            .Sorted = False
             boucle = 0
             Do While boucle <= max
                 ' The last five characters of each key are the record index written by
@@ -244,7 +248,7 @@ Friend Class RechRemp
 
         Dim NomRech As String = TextRech.Text
         Dim NomRemp As String = TextRemp.Text
-        Dim PhonRech As String = Phonetique(NomRech)
+        Dim PhonRech As String = Phonetique((NomRech))
 
         ' modifFiche marks only the record being processed. It is cleared here and again after
         ' each record, so a change in one record does not make the next one get written back.
@@ -293,17 +297,17 @@ Friend Class RechRemp
                     'on remplace partout : on utilise la fonction Replace fournie par VB, plus simple
                     If ActeTemp.Sujet.Nom.Contains(NomRech) Then
                         ActeTemp.Sujet.Nom = Replace(ActeTemp.Sujet.Nom, NomRech, NomRemp, , , option_casse)
-                        ' NomTri is derived from Sujet.Nom by Phonetique, so it is rebuilt
-                        ' whenever the name changes. The search uses NomTri as the start of its
-                        ' sort key.
-                        ActeTemp.NomTri = Phonetique(ActeTemp.Sujet.Nom)
+                        ' NomTri and NomPhon are rebuilt from Sujet.Nom as EnregistrerActe makes
+                        ' them whenever the name changes. The search uses NomTri as the start of
+                        ' its sort key.
+                        ActeTemp.NomTri = ActeTemp.Sujet.Nom : ActeTemp.NomPhon = Phonetique(ActeTemp.NomTri)
                         ' compte counts fields changed, not occurrences. A field holding "Martin
                         ' Martin" counts once. "Martin" in both Pere.Nom and Temoin1.Nom counts 2.
                         compte += 1 : modifFiche = True
                     End If
                     If ActeTemp.Sujet2.Nom.Contains(NomRech) Then
                         ActeTemp.Sujet2.Nom = Replace(ActeTemp.Sujet2.Nom, NomRech, NomRemp, , , option_casse)
-                        ActeTemp.NomTri2 = Phonetique(ActeTemp.Sujet2.Nom)
+                        ActeTemp.NomTri2 = ActeTemp.Sujet2.Nom : ActeTemp.NomPhon2 = Phonetique(ActeTemp.NomTri2)
                         compte += 1 : modifFiche = True
                     End If
                     If ActeTemp.Pere.Nom.Contains(NomRech) Then
@@ -350,12 +354,12 @@ Friend Class RechRemp
                     ' This = follows Option Compare Text, so "martin" replaces a field holding
                     ' "MARTIN" even with OptionRespCasse checked.
                     If ActeTemp.Sujet.Nom = NomRech Then
-                        ActeTemp.Sujet.Nom = NomRemp : ActeTemp.NomTri = Phonetique(ActeTemp.Sujet.Nom)
+                        ActeTemp.Sujet.Nom = NomRemp : ActeTemp.NomTri = ActeTemp.Sujet.Nom : ActeTemp.NomPhon = Phonetique(ActeTemp.NomTri)
                         compte += 1 : modifFiche = True
                     End If
                     If ActeTemp.Sujet2.Nom = NomRech Then
-                        ' NomTri2 is kept derived from Sujet2.Nom in the same way as NomTri.
-                        ActeTemp.Sujet2.Nom = NomRemp : ActeTemp.NomTri2 = Phonetique(ActeTemp.Sujet2.Nom)
+                        ' NomTri2 and NomPhon2 are rebuilt from Sujet2.Nom in the same way.
+                        ActeTemp.Sujet2.Nom = NomRemp : ActeTemp.NomTri2 = ActeTemp.Sujet2.Nom : ActeTemp.NomPhon2 = Phonetique(ActeTemp.NomTri2)
                         compte += 1 : modifFiche = True
                     End If
                     If ActeTemp.Pere.Nom = NomRech Then

@@ -7,6 +7,13 @@ Friend Module Programme
 
     Friend Fenetre As Global.ZENRAZO.Ecran
     Friend Accueil As Global.ZENRAZO.Accueil
+
+    ''' <summary>The list window, as the program's default instance (on the forms' thread).</summary>
+    Friend ReadOnly Property Liste As ListActes
+        Get
+            Return Global.ZENRAZO.My.MyProject.Forms.ListActes
+        End Get
+    End Property
     Friend AuDemarrage As List(Of String)
     Friend ReadOnly Donnees As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Programme).Assembly.Location), "data")
 
@@ -63,6 +70,16 @@ Friend Module Programme
                                                                                    Accueil.BoutonOK.PerformClick()
                                                                                End Sub))
         Return dossier
+    End Function
+
+    ''' <summary>Opens a copy of a data file as Main does for the command line; gives its path.</summary>
+    Friend Function Ouvre(nom As String) As String
+        Dim chemin = Copie(nom, Vierge())
+        Ui.Run(Sub()
+                   nomFichier2 = chemin
+                   Fenetre.MenuOuvrir_Click(Fenetre.MenuOuvrir, EventArgs.Empty)
+               End Sub, Ui.Bouton(DialogResult.OK, "Informations"))
+        Return chemin
     End Function
 
 End Module
