@@ -15,8 +15,9 @@ Partial Friend Class Ecran
     End Sub
 
     Friend Sub MenuEnreg_Click(sender As Object, e As EventArgs) Handles MenuEnreg.Click
-        If (sender Is Tempo And tempoEcoule) OrElse ((modifFichier Or sender Is MenuEnreg) AndAlso EnregistrerActe()) Then
-            If Len(nomFichier2) = 0 Or (nouveauFichier And Len(Dir(nomFichier, FileAttribute.Normal)) > 0) Then
+        ' From MenuOuvrir (TMAO2ZENRAZO), the converted register is saved to the target already set.
+        If (sender Is Tempo And tempoEcoule) OrElse sender Is MenuOuvrir OrElse ((modifFichier Or sender Is MenuEnreg) AndAlso EnregistrerActe()) Then
+            If Len(nomFichier2) = 0 Or (nouveauFichier And sender IsNot MenuOuvrir And Len(Dir(nomFichier, FileAttribute.Normal)) > 0) Then
                 nomFichier2 = GetFileName("Enregistrer le fichier...", "Fichier texte tabulé (*.tmt)|*.tmt", Dossier(nomFichier), Mid(antislash & nomFichier, InStrRev(antislash & nomFichier, antislash, , CompareMethod.Text) + 1), New SaveFileDialog)
             End If
 
