@@ -30,7 +30,7 @@ Public Class SaisieTests
                    Assert.True(e.DateNais2.Visible)
                    Assert.Equal("1", e.NumAct.Text)
                    Assert.Equal("Metz 57", e.LieuActe.Text)
-                   Assert.EndsWith(" - M57463 Metz", e.Text)
+                   Assert.Equal("ZENRAZO - M57463 Metz", e.Text)
                    Assert.True(e.Enabled)
                End Sub)
     End Sub

@@ -10,6 +10,7 @@ Friend Module Ui
     Private minuteur As Timer
     Private ReadOnly reponses As New List(Of Reponse)
     Private ReadOnly enCours As New List(Of Form)
+    Private ReadOnly dialogues As New HashSet(Of Form)
     Private attente As Integer
     Private erreurReponse As Exception
 
@@ -32,6 +33,11 @@ Friend Module Ui
                                        pret.Set()
                                        Application.Run()
                                    End Sub)
+        ' Every form is disposed on its thread before the test domain goes, dialogs included, so that
+        ' no finalizer reaches for the display afterwards.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() porte.Invoke(Sub()
+                                                                               For Each f In Application.OpenForms.Cast(Of Form).Concat(dialogues).ToList() : f.Dispose() : Next
+                                                                           End Sub)
         fil.SetApartmentState(Threading.ApartmentState.STA)
         fil.IsBackground = True
         fil.Start()
@@ -66,6 +72,7 @@ Friend Module Ui
             If f.Modal AndAlso f.Visible AndAlso Not enCours.Contains(f) Then dialogue = f
         Next
         If dialogue Is Nothing Then attente = 0 : Return
+        dialogues.Add(dialogue)
         Dim vu = Texte(dialogue)
         If reponses.Count > 0 AndAlso InStr(vu, reponses(0).Contient) > 0 Then
             Dim r = reponses(0)
