@@ -13,9 +13,8 @@ Public Class ConversionTests
         Champ(Text.Encoding.ASCII.GetBytes(texte))
     End Sub
 
-    <Fact>
-    Public Sub UnFichierTMDevientUnRegistre()
-        Dim dossier = Programme.Vierge()
+    ''' <summary>Writes M57463.tm in the folder: two records and the notes.</summary>
+    Friend Shared Function FichierTM(dossier As String) As String
         Octets.Clear()
         Octets.AddRange({2, 0, 0, 0, 0, 0})
         For Each c In {"MARTIN", "Pierre (25)", "Jean, WEBER Anne"} : Champ(c) : Next
@@ -31,8 +30,15 @@ Public Class ConversionTests
         For Each c In {"", "", "", ""} : Champ(c) : Next
         Octets.AddRange({27, 0, 0})
         Champ("mariages")
-        Dim tm = IO.Path.Combine(dossier, "M57463.tm"), tmt = IO.Path.Combine(dossier, "M57463.tmt")
+        Dim tm = IO.Path.Combine(dossier, "M57463.tm")
         IO.File.WriteAllBytes(tm, Octets.ToArray())
+        Return tm
+    End Function
+
+    <Fact>
+    Public Sub UnFichierTMDevientUnRegistre()
+        Dim dossier = Programme.Vierge()
+        Dim tm = FichierTM(dossier), tmt = IO.Path.Combine(dossier, "M57463.tmt")
         Ui.Run(Sub()
                    Assert.True(TMAO2ZENRAZO(tm, tmt, False))
                    Assert.Equal(3, TabActes.Count)
@@ -47,9 +53,34 @@ Public Class ConversionTests
                    Assert.Equal(New Date(1820, 3, 12), TabActes(2).Dat)
                    Assert.False(modifFichier)
                End Sub)
+        VerifieTMT(tmt)
+    End Sub
+
+    Private Shared Sub VerifieTMT(tmt As String)
         Dim lignes = IO.File.ReadAllLines(tmt, Text.Encoding.GetEncoding(1252))
         Assert.Equal(4, lignes.Length)
         Assert.StartsWith("06/11/1796" & vbTab & "16/brum/05" & vbTab & "MARTIN" & vbTab & "Pierre", lignes(2))
+    End Sub
+
+    <Fact>
+    Public Sub LaLigneDeCommandeConvertitSansFenetreEtSArrete()
+        Dim dossier = Programme.Vierge()
+        Dim tm = FichierTM(dossier), tmt = IO.Path.Combine(dossier, "M57463.tmt"), reglages = IO.Path.Combine(dossier, "reglages")
+        Dim lance = Function()
+                        Dim p As New ProcessStartInfo("mono", """" & GetType(Ecran).Assembly.Location & """ """ & tm & " " & tmt & """") With {.UseShellExecute = False}
+                        p.EnvironmentVariables("XDG_DATA_HOME") = reglages
+                        Return Diagnostics.Process.Start(p)
+                    End Function
+        ' The first start of the month saves DateMAJ, then asks about the update: it is stopped there.
+        Dim premier = lance()
+        Dim fin = Now.AddSeconds(30)
+        While Not (IO.Directory.Exists(reglages) AndAlso IO.Directory.GetFiles(reglages, "user.config", IO.SearchOption.AllDirectories).Any()) And Now < fin
+            Threading.Thread.Sleep(200)
+        End While
+        premier.Kill()
+        Dim second = lance()
+        Assert.True(second.WaitForExit(60000))
+        VerifieTMT(tmt)
     End Sub
 
 End Class

@@ -17,8 +17,16 @@ Friend Module Programme
     Friend AuDemarrage As List(Of String)
     Friend ReadOnly Donnees As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Programme).Assembly.Location), "data")
 
+    ''' <summary>What the program handed to the desktop's opener, one path a line.</summary>
+    Friend ReadOnly Ouverts As String = IO.Path.Combine(IO.Path.GetTempPath(), "zenrazo-ouverts-" & Guid.NewGuid().ToString("N"))
+
     Friend Sub Demarre()
         If Fenetre IsNot Nothing Then Return
+        ' A stand-in for the desktop's xdg-open, first on the PATH, notes the files it is given.
+        IO.Directory.CreateDirectory(Ouverts)
+        IO.File.WriteAllText(IO.Path.Combine(Ouverts, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & Ouverts & "/ouverts.txt" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(Ouverts, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Ouverts & ":" & Environment.GetEnvironmentVariable("PATH"))
         Ui.Run(Sub()
                    Global.ZENRAZO.My.MySettings.Default.DateMAJ = "0"
                    Global.ZENRAZO.My.MySettings.Default.Save()

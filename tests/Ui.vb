@@ -64,6 +64,7 @@ Friend Module Ui
         If erreur Is Nothing Then erreur = erreurReponse
         If erreur IsNot Nothing Then Throw New Exception("Erreur dans le programme : " & erreur.ToString() & vbLf & String.Join(vbLf, Vus), erreur)
         Assert.True(restent = 0, restent & " dialogue(s) attendu(s) et non vus ; vus : " & String.Join(" / ", Vus))
+        Assert.DoesNotContain(Vus, Function(v) v.StartsWith("INATTENDU"))
     End Sub
 
     Private Sub Repond(sender As Object, e As EventArgs)
