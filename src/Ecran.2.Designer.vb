@@ -301,7 +301,6 @@ Partial Class Ecran
         Me.MenuEnvoi.Padding = New System.Windows.Forms.Padding(0)
         Me.MenuEnvoi.Size = New System.Drawing.Size(71, 31)
         Me.MenuEnvoi.Text = "Envoi"
-        Me.MenuEnvoi.Visible = False
         '
         'MenuInfos
         '
