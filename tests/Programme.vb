@@ -32,6 +32,8 @@ Friend Module Programme
                    Global.ZENRAZO.My.MySettings.Default.Save()
                    Fenetre = Global.ZENRAZO.My.MyProject.Forms.Ecran
                    Fenetre.Show()
+                   ' The window opens maximized; with no window manager under Xvfb, the test gives it the screen.
+                   Fenetre.Bounds = Screen.PrimaryScreen.WorkingArea
                    Accueil = Global.ZENRAZO.My.MyProject.Forms.Accueil
                End Sub, Bouton(DialogResult.Cancel, "mise à jour"), Bouton(DialogResult.OK, "Erreur de syntaxe"))
         AuDemarrage = New List(Of String)(Vus)
