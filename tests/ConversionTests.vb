@@ -79,7 +79,9 @@ Public Class ConversionTests
         End While
         premier.Kill()
         Dim second = lance()
-        Assert.True(second.WaitForExit(60000))
+        Dim fini = second.WaitForExit(60000)
+        If Not fini Then second.Kill()
+        Assert.True(fini)
         VerifieTMT(tmt)
     End Sub
 
