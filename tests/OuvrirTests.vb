@@ -50,13 +50,8 @@ Public Class OuvrirTests
 
     <Fact>
     Public Sub UneDateFausseEstSignaleeEtLaFusionAjouteLesActes()
-        Dim dossier = Programme.Vierge()
-        Dim chemin = Programme.Copie("N57463.tmt", dossier)
-        Dim autre = Programme.Copie("N57463-2.tmt", dossier)
-        Ui.Run(Sub()
-                   nomFichier2 = chemin
-                   Programme.Fenetre.MenuOuvrir_Click(Programme.Fenetre.MenuOuvrir, EventArgs.Empty)
-               End Sub, Infos())
+        Dim chemin = Programme.Ouvre("N57463.tmt")
+        Dim autre = Programme.Copie("N57463-2.tmt", IO.Path.GetDirectoryName(chemin))
         Ui.Run(Sub() Programme.Fenetre.MenuFusion_Click(Programme.Fenetre.MenuFusion, EventArgs.Empty),
                Ui.Fichier(autre), Ui.Bouton(DialogResult.OK, "Date de l'acte 5 non valide : 45/13/1823"))
         Ui.Run(Sub()
@@ -72,12 +67,8 @@ Public Class OuvrirTests
 
     <Fact>
     Public Sub UnRegistreEnregistrePuisRouvertDonneLesMemesActes()
-        Dim chemin = Programme.Copie("N57463.tmt", Programme.Vierge())
+        Dim chemin = Programme.Ouvre("N57463.tmt")
         Dim avant As List(Of ActeType) = Nothing
-        Ui.Run(Sub()
-                   nomFichier2 = chemin
-                   Programme.Fenetre.MenuOuvrir_Click(Programme.Fenetre.MenuOuvrir, EventArgs.Empty)
-               End Sub, Infos())
         Ui.Run(Sub()
                    avant = New List(Of ActeType)(TabActes)
                    Programme.Fenetre.MenuEnreg.PerformClick()
