@@ -101,10 +101,11 @@ Friend Class Accueil
         Dim NomTemporaire As String
         Dim NouveauFichier As Boolean
 
-        ' A new file is needed unless the type is index 6 or the commune's last five characters
-        ' already match the code in the current file name. That code starts two characters after
-        ' the last backslash, past the type letter. For example, "\BA12345.tmt" yields "12345".
-        NouveauFichier = (TypeActe.SelectedIndex <> 6 And Len(Commune.Text) > 0 And Strings.Right(Commune.Text, 5) <> Mid$(nomFichier, InStrRev(nomFichier, antislash, , CompareMethod.Text) + 2, 5))
+        ' A new file is needed unless the type is index 6 or the last five characters of the
+        ' commune (or, for a member's ascendance, of the member number after it) already match the
+        ' code in the current file name. That code starts two characters after the last backslash,
+        ' past the type letter. For example, "\BA12345.tmt" yields "12345".
+        NouveauFichier = (TypeActe.SelectedIndex <> 6 And Len(Commune.Text & NumAdh.Text) > 0 And Strings.Right(Commune.Text & NumAdh.Text, 5) <> Mid$(nomFichier, InStrRev(nomFichier, antislash, , CompareMethod.Text) + 2, 5))
         If NouveauFichier Then
             nomFichier = Dossier(nomFichier)
         End If

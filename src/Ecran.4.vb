@@ -168,6 +168,8 @@ Partial Friend Class Ecran
                         Application.DoEvents()
 
                         modifFichier = False
+                        ' nomFichier held the backup's name above: the register goes by the file saved.
+                        nomFichier = nomFichier2
                         MenuFusion.Enabled = True
                         If sender IsNot MenuOuvrir Then AppTitleUpdate(nomFichier2, "enregistré")
 
@@ -305,6 +307,8 @@ Partial Friend Class Ecran
     End Sub
 
     Private Sub MenuRechRemp_Click(sender As Object, e As EventArgs) Handles MenuRechRemp.Click
+        ' The act on the form is stored first, as the dialog shows an act of TabActes when it closes.
+        EnregistrerActe()
         RechRemp.ShowDialog()
     End Sub
 

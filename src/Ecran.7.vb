@@ -57,9 +57,9 @@ Partial Friend Class Ecran
                 BoutonVaDernier.Text = Val(BoutonVaDernier.Text) + 1
                 NumAct.Text = BoutonVaDernier.Text
                 NumAct.Tag = NumAct.Text
-                ' The record place is the commune text without its last three characters. The list
-                ' index is copied so both point to the same entry.
-                LieuActe.Text = Microsoft.VisualBasic.Left(Accueil.Commune.Text, Len(Accueil.Commune.Text) - 3)
+                ' The record place is the commune text without its last three characters, none for
+                ' a member's ascendance. The list index is copied so both point to the same entry.
+                LieuActe.Text = Microsoft.VisualBasic.Left(Accueil.Commune.Text, Math.Max(Len(Accueil.Commune.Text) - 3, 0))
                 LieuActe.SelectedIndex = Accueil.Commune.SelectedIndex
                 modifFiche = True
                 DateActe.Focus()

@@ -288,6 +288,11 @@ Friend Class RechRemp
             ' All edits go to ActeTemp and are written back into TabActes at boucle only when
             ' modifFiche is True.
             ActeTemp = TabActes(boucle)
+            ' A field that was never filled holds Nothing, which the InStr of the search takes as
+            ' empty but String.Contains cannot take: the fields looked at are made empty first.
+            Vide(ActeTemp.Sujet) : Vide(ActeTemp.Sujet2) : Vide(ActeTemp.Pere) : Vide(ActeTemp.Mere) : Vide(ActeTemp.Veuvage1) : Vide(ActeTemp.Pere2)
+            Vide(ActeTemp.Mere2) : Vide(ActeTemp.Veuvage2) : Vide(ActeTemp.Temoin1) : Vide(ActeTemp.Temoin2) : Vide(ActeTemp.Temoin3) : Vide(ActeTemp.Temoin4)
+            ActeTemp.InfoEv &= texteVide : ActeTemp.Lieu &= texteVide : ActeTemp.NaisLieu &= texteVide : ActeTemp.NaisLieu2 &= texteVide
             If option_parcoursNom Then
                 ' String.Contains is an ordinal, case-sensitive test and does not follow
                 ' option_casse. A field is only rewritten when NomRech appears in it with exactly
@@ -892,5 +897,9 @@ Friend Class RechRemp
         Cursor = Cursors.Default
         ' Setting LabelNb here also satisfies the empty-replacement guard for the next replace.
         LabelNb.Text = compte & " remplacements faits"
+    End Sub
+
+    Private Sub Vide(ByRef p As PersoType)
+        p.Nom &= texteVide : p.Prenoms &= texteVide : p.Age &= texteVide : p.Profession &= texteVide : p.Info &= texteVide
     End Sub
 End Class

@@ -17,9 +17,18 @@ Public Class ExportsTests
 
     <Fact>
     Public Sub ChercherListeLesActesEtRemplacerLesCompte()
-        Programme.Ouvre("N57463.tmt")
+        Dim chemin = Programme.Ouvre("N57463.tmt")
         Dim r As RechRemp = Nothing, trouves As String = Nothing, liste As New List(Of String)
-        Ui.Run(Sub() Programme.Fenetre.MenuRechRemp.PerformClick(),
+        Ui.Run(Sub()
+                   ' An act typed through the form, left on it when Chercher is chosen.
+                   Dim e = Programme.Fenetre
+                   e.BoutonVaDernier.PerformClick()
+                   e.BoutonAjout.PerformClick()
+                   e.DateActe.Text = "01/01/1830"
+                   Programme.Tape(e.Nom1, "martin", "Nom_KeyPress", "Nom_Leave")
+                   e.Prenoms1.Text = "Paul"
+                   e.MenuRechRemp.PerformClick()
+               End Sub,
                Ui.Avec("Chercher-Remplacer", Sub(f)
                                                  r = CType(f, RechRemp)
                                                  r.BoutonChercher.PerformClick()
@@ -36,25 +45,39 @@ Public Class ExportsTests
                                                  r.TextRech.Text = "MARTAN"
                                                  r.OptionCorrespPhon.Checked = True
                                                  r.BoutonChercher.PerformClick()
-                                                 Assert.Equal("1 actes trouvés", r.LabelNb.Text)
+                                                 Assert.Equal("2 actes trouvés", r.LabelNb.Text)
                                                  r.OptionCorrespPhon.Checked = False
                                                  r.OptionCorrespTout.Checked = True
-                                                 r.TextRech.Text = "MARTIN"
+                                                 r.TextRech.Text = "martin"
                                                  r.TextRemp.Text = "MARTINY"
+                                                 r.BoutonRemplacer.PerformClick()
+                                                 Assert.Equal("4 remplacements faits", r.LabelNb.Text)
+                                                 ' The options the dialog opens with, Âge ticked too.
+                                                 r.OptionPrenom.Checked = True : r.OptionAge.Checked = True : r.OptionProf.Checked = True : r.OptionNotes.Checked = True : r.OptionLieu.Checked = True
+                                                 r.OptionRespCasse.Checked = True
+                                                 r.OptionCorrespTexte.Checked = True
+                                                 r.TextRech.Text = "MARTINY"
+                                                 r.TextRemp.Text = "MARTINEZ"
                                                  r.BoutonRemplacer.PerformClick()
                                                  f.Close()
                                              End Sub),
                Ui.Bouton(DialogResult.OK, "taper du texte"), Ui.Bouton(DialogResult.OK, "cocher au moins"))
-        Assert.Equal("1 actes trouvés", trouves)
-        Assert.StartsWith("MARTIN Jean", liste.Single())
-        Assert.EndsWith("12/03/1820   A00001", liste.Single())
+        Assert.Equal("2 actes trouvés", trouves)
+        Assert.StartsWith("MARTIN Jean", liste(0))
+        Assert.EndsWith("12/03/1820   A00001", liste(0))
+        Assert.StartsWith("MARTIN Paul", liste(1))
         Ui.Run(Sub()
-                   Assert.Equal("2 remplacements faits", r.LabelNb.Text)
-                   Assert.Equal("MARTINY", TabActes(1).Sujet.Nom)
-                   Assert.Equal("MARTINY", TabActes(1).Sujet2.Nom)
-                   Assert.Equal("MARTINY", TabActes(1).NomTri)
+                   Assert.Equal("4 remplacements faits", r.LabelNb.Text)
+                   Assert.Equal("MARTINEZ", TabActes(1).Sujet.Nom)
+                   Assert.Equal("MARTINEZ", TabActes(1).Sujet2.Nom)
+                   Assert.Equal("MARTINEZ", TabActes(1).NomTri)
+                   Assert.Equal("MARTINEZ", TabActes(5).Sujet.Nom)
                    Assert.True(modifFichier)
+                   Programme.Fenetre.MenuEnreg.PerformClick()
                End Sub)
+        Dim texte = IO.File.ReadAllText(chemin, Ansi)
+        Assert.Contains(vbTab & "MARTINEZ" & vbTab & "Paul" & vbTab, texte)
+        Assert.DoesNotContain("MARTIN" & vbTab, texte)
     End Sub
 
     <Fact>
@@ -104,15 +127,12 @@ Public Class ExportsTests
 
     <Fact>
     Public Sub EnvoiEmballeLeFichierDansUnMessage()
-        Dim chemin = Programme.Ouvre("N57463.tmt"), nom As String = Nothing
-        Ui.Run(Sub()
-                   Programme.Fenetre.MenuEnvoi.PerformClick()
-                   nom = IO.Path.GetFileName(nomFichier)
-               End Sub)
+        Dim chemin = Programme.Ouvre("N57463.tmt")
+        Ui.Run(Sub() Programme.Fenetre.MenuEnvoi.PerformClick())
         Dim eml = IO.File.ReadAllText(chemin & ".eml", Ansi)
         Dim limite = eml.Substring(eml.IndexOf("boundary=""") + 10, 36)
         Assert.StartsWith("MIME-Version: 1.0" & vbCrLf & "Subject: Fichier de saisie ZENRAZO", eml)
-        Assert.Contains("--" & limite & vbCrLf & "Content-Type: text/plain;" & vbCrLf & " name=""" & nom & """", eml)
+        Assert.Contains("--" & limite & vbCrLf & "Content-Type: text/plain;" & vbCrLf & " name=""N57463.tmt""", eml)
         Assert.Contains(IO.File.ReadAllText(chemin, Ansi), eml)
         Assert.EndsWith("--" & limite & "--" & vbCrLf & vbCrLf, eml)
     End Sub

@@ -36,6 +36,46 @@ Public Class SaisieTests
     End Sub
 
     <Fact>
+    Public Sub NouveauPourUneAscendanceDonneLeFichierDeLAdherent()
+        Dim chemin = IO.Path.Combine(Programme.Vierge(), "A00042.tmt"), propose As String = Nothing
+        Dim a = Programme.Accueil
+        Ui.Run(Sub() Programme.Fenetre.MenuNouveau.PerformClick(),
+               Ui.Avec("Informations", Sub(f)
+                                           a.TypeActe.SelectedIndex = 10
+                                           a.BoutonOK.PerformClick()
+                                           a.TypeActe.SelectedIndex = 10
+                                           a.NumAdh.Text = "42"
+                                           a.BoutonOK.PerformClick()
+                                       End Sub),
+               Ui.Bouton(DialogResult.OK, "numéro d'adhérent"))
+        Ui.Run(Sub()
+                   Dim e = Programme.Fenetre
+                   Assert.Equal(2, typ)
+                   Assert.Equal("A00042.tmt", nomFichier)
+                   Assert.Equal("ZENRAZO - A00042 Ascendance adhérent", e.Text)
+                   Assert.Equal("1", e.NumAct.Text)
+                   Assert.True(e.Enabled)
+                   e.DateActe.Text = "12/03/1850"
+                   Programme.Tape(e.Nom1, "dupont", "Nom_KeyPress", "Nom_Leave")
+                   e.Prenoms1.Text = "Jean"
+                   e.MenuEnreg.PerformClick()
+               End Sub, Ui.Avec("Enregistrer", Sub(f)
+                                                   propose = Ui.Tous(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text
+                                                   Ui.Fichier(chemin).Action(f)
+                                               End Sub))
+        Assert.Equal("A00042.tmt", propose)
+        Ui.Run(Sub()
+                   FichierFermer()
+                   nomFichier2 = chemin
+                   Programme.Fenetre.MenuOuvrir_Click(Programme.Fenetre.MenuOuvrir, EventArgs.Empty)
+               End Sub, Ui.Bouton(DialogResult.OK, "Informations"))
+        Ui.Run(Sub()
+                   Assert.Equal("Ascendance adhérent", a.TypeActe.Text)
+                   Assert.Equal("DUPONT", TabActes(1).Sujet.Nom)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UnActeSaisiSuitLesReglesDesChamps()
         Programme.Nouveau(0, "Metz 57463")
         Ui.Run(Sub()
@@ -140,6 +180,19 @@ Public Class SaisieTests
                End Sub)
         Assert.Contains(vbTab & "Anne Marie" & vbTab, IO.File.ReadAllText(chemin, Text.Encoding.GetEncoding(1252)))
         Assert.Contains(vbTab & "Anne" & vbTab, IO.File.ReadAllText(chemin.Replace(".tmt", "_bak.tmt"), Text.Encoding.GetEncoding(1252)))
+        ' Changed again after the two saves, then Fin with "auto." saves it to the register's own file.
+        Ui.Run(Sub()
+                   Dim e = Programme.Fenetre
+                   e.Prenoms1.Text = "Anne Louise"
+                   modifFiche = True
+                   Assert.True(EnregistrerActe())
+                   Assert.Equal("* ZENRAZO - N57463 Metz (modifié)", e.Text)
+                   Assert.True(EnregAutoEnabled())
+                   e.MenuQuitter.PerformClick()
+                   Assert.False(e.CadreActe.Visible)
+               End Sub)
+        Assert.Contains(vbTab & "Anne Louise" & vbTab, IO.File.ReadAllText(chemin, Text.Encoding.GetEncoding(1252)))
+        Assert.Contains(vbTab & "Anne Marie" & vbTab, IO.File.ReadAllText(chemin.Replace(".tmt", "_bak.tmt"), Text.Encoding.GetEncoding(1252)))
     End Sub
 
     <Fact>
