@@ -66,11 +66,7 @@ Public Class ConversionTests
     Public Sub LaLigneDeCommandeConvertitSansFenetreEtSArrete()
         Dim dossier = Programme.Vierge()
         Dim tm = FichierTM(dossier), tmt = IO.Path.Combine(dossier, "M57463.tmt"), reglages = IO.Path.Combine(dossier, "reglages")
-        Dim lance = Function()
-                        Dim p As New ProcessStartInfo("mono", """" & GetType(Ecran).Assembly.Location & """ """ & tm & " " & tmt & """") With {.UseShellExecute = False}
-                        p.EnvironmentVariables("XDG_DATA_HOME") = reglages
-                        Return Diagnostics.Process.Start(p)
-                    End Function
+        Dim lance = Function() Programme.Lance(reglages, tm & " " & tmt)
         ' The first start of the month saves DateMAJ, then asks about the update: it is stopped there.
         Dim premier = lance()
         Dim fin = Now.AddSeconds(30)

@@ -24,9 +24,7 @@ Public Class DemarrageTests
     Public Sub OKSurLaMiseAJourConfieLaPageAuNavigateurEtTermine()
         Dim dossier = Programme.Vierge(), exe = GetType(Ecran).Assembly.Location, trace = IO.Path.Combine(Programme.Ouverts, "ouverts.txt")
         Dim page = "http://localhost/zenrazo.php?version=" & Format(IO.File.GetLastWriteTime(exe), "yyyyMMdd")
-        Dim p As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False}
-        p.EnvironmentVariables("XDG_DATA_HOME") = dossier
-        Dim lance = Diagnostics.Process.Start(p)
+        Dim lance = Programme.Lance(dossier)
         ' The first start of the month asks; OK is given from the keyboard, as a user does.
         Diagnostics.Process.Start("xdotool", "search --sync --name ""rifier la mise"" sleep 1 windowfocus --sync key Return").WaitForExit(60000)
         Dim fini = lance.WaitForExit(60000)

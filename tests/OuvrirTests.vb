@@ -72,10 +72,8 @@ Public Class OuvrirTests
         Ui.Run(Sub()
                    avant = New List(Of ActeType)(TabActes)
                    Programme.Fenetre.MenuEnreg.PerformClick()
-                   FichierFermer()
-                   nomFichier2 = chemin
-                   Programme.Fenetre.MenuOuvrir_Click(Programme.Fenetre.MenuOuvrir, EventArgs.Empty)
-               End Sub, Infos())
+               End Sub)
+        Programme.Rouvre(chemin)
         Ui.Run(Sub()
                    Assert.Equal(avant.Count, TabActes.Count)
                    For i = 1 To avant.Count - 1

@@ -84,12 +84,24 @@ Friend Module Programme
 
     ''' <summary>Opens a copy of a data file as Main does for the command line; gives its path.</summary>
     Friend Function Ouvre(nom As String) As String
-        Dim chemin = Copie(nom, Vierge())
+        Return Rouvre(Copie(nom, Vierge()))
+    End Function
+
+    ''' <summary>Closes any register and opens the file as Main does for the command line.</summary>
+    Friend Function Rouvre(chemin As String) As String
         Ui.Run(Sub()
+                   FichierFermer()
                    nomFichier2 = chemin
                    Fenetre.MenuOuvrir_Click(Fenetre.MenuOuvrir, EventArgs.Empty)
                End Sub, Ui.Bouton(DialogResult.OK, "Informations"))
         Return chemin
+    End Function
+
+    ''' <summary>Starts the program as a process of its own, its settings in the folder given.</summary>
+    Friend Function Lance(reglages As String, Optional argument As String = "") As Diagnostics.Process
+        Dim p As New ProcessStartInfo("mono", """" & GetType(Global.ZENRAZO.Ecran).Assembly.Location & """" & If(argument = "", "", " """ & argument & """")) With {.UseShellExecute = False}
+        p.EnvironmentVariables("XDG_DATA_HOME") = reglages
+        Return Diagnostics.Process.Start(p)
     End Function
 
 End Module

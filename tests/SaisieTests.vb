@@ -64,11 +64,7 @@ Public Class SaisieTests
                                                    Ui.Fichier(chemin).Action(f)
                                                End Sub))
         Assert.Equal("A00042.tmt", propose)
-        Ui.Run(Sub()
-                   FichierFermer()
-                   nomFichier2 = chemin
-                   Programme.Fenetre.MenuOuvrir_Click(Programme.Fenetre.MenuOuvrir, EventArgs.Empty)
-               End Sub, Ui.Bouton(DialogResult.OK, "Informations"))
+        Programme.Rouvre(chemin)
         Ui.Run(Sub()
                    Assert.Equal("Ascendance adhérent", a.TypeActe.Text)
                    Assert.Equal("DUPONT", TabActes(1).Sujet.Nom)
