@@ -25,8 +25,9 @@ Public Class DemarrageTests
         Dim dossier = Programme.Vierge(), exe = GetType(Ecran).Assembly.Location, trace = IO.Path.Combine(Programme.Ouverts, "ouverts.txt")
         Dim page = "http://localhost/zenrazo.php?version=" & Format(IO.File.GetLastWriteTime(exe), "yyyyMMdd")
         Dim lance = Programme.Lance(dossier)
-        ' The first start of the month asks; OK is given from the keyboard, as a user does.
-        Diagnostics.Process.Start("xdotool", "search --sync --name ""rifier la mise"" sleep 1 windowfocus --sync key Return").WaitForExit(60000)
+        ' The first start of the month asks; OK is given from the keyboard, as a user does, sent to the
+        ' prompt's window so that the X focus stays with the program under test.
+        Diagnostics.Process.Start("xdotool", "search --sync --name ""rifier la mise"" sleep 1 key --window %1 Return").WaitForExit(60000)
         Dim fini = lance.WaitForExit(60000)
         If Not fini Then lance.Kill()
         Assert.True(fini)

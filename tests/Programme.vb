@@ -39,12 +39,18 @@ Friend Module Programme
         AuDemarrage = New List(Of String)(Vus)
     End Sub
 
-    ''' <summary>Closes any register, as the program does before a new one, in a folder of its own.</summary>
+    ''' <summary>
+    ''' Closes any register, as the program does before a new one, in a folder of its own made the
+    ''' current one: Nouveau names the new register there, as for a user working in that folder.
+    ''' </summary>
     Friend Function Vierge() As String
         Demarre()
         Ui.Run(Sub() Global.ZENRAZO.FichierFermer())
         Dim dossier = IO.Path.Combine(IO.Path.GetTempPath(), "zenrazo-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(dossier)
+        ' Mono's Dir lists no "." entry, so Dossier would take an empty current folder for a missing
+        ' one; a user's working folder is not empty, and this one holds a folder of its own.
+        IO.Directory.CreateDirectory(IO.Path.Combine(dossier, "archives"))
+        IO.Directory.SetCurrentDirectory(dossier)
         Return dossier
     End Function
 
