@@ -24,6 +24,8 @@ Friend Class Accueil
 
             ElseIf NumAdh.Visible AndAlso Len(NumAdh.Text) = 0 Then
                 MsgBox("Veuillez saisir votre numéro d'adhérent dans la case adéquate.", vbExclamation, "Saisie incomplète")
+                NumAdh.Focus()
+                e.Cancel = True
 
             Else
                 'Passage à la ligne de l'acte.

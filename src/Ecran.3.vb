@@ -81,13 +81,14 @@ Partial Friend Class Ecran
         Dim sender As String = eventSender.ToString
         Dim dansNote As Boolean
         ' Fields whose name begins with "Note" keep Enter; in any other field, or when no field is
-        ' recorded, Enter becomes Tab and moves to the next field.
+        ' recorded, Enter becomes Tab and moves to the next field, and is not typed.
         If curseurdans IsNot Nothing Then dansNote = (Strings.Left(curseurdans.Name, 4) = "Note")
         keyAscii = Asc(eventArgs.KeyChar)
 
         If keyAscii = 13 Then
             If curseurdans Is Nothing OrElse Not dansNote Then
                 SendKeys.SendWait("{TAB}")
+                keyAscii = 0
             ElseIf dansNote And curseurdans IsNot Nothing Then
             End If
         End If

@@ -44,7 +44,7 @@ Partial Friend Class Ecran
                         End If
                     End If
                     Try
-                        Select Case UCase(Strings.Right(nomFichier2, 3))
+                        Select Case UCase(Mid(nomFichier2, InStrRev(nomFichier2, point) + 1))
                             Case "TMT"
                                 Dim ObjStreamWriter As StreamWriter = New StreamWriter(nomFichier2, False, System.Text.Encoding.Default)
                                 ObjStreamWriter.WriteLine(Replace("!Date|Date répu|Nom|Prénoms|Lieu origine|Date naissance|Sexe|Age|Profession|(Veuvage, à répartir)|Notes|Père prénoms|Mère nom|Mère prénoms|Nom2|Prénoms2|Lieu origine2|Date naissance2|Age2|Profession2|(Veuvage2, à répartir)|Notes2|Père prénoms2|Mère nom2|Mère prénoms2|Témoin1 nom|Prénoms|Age|Profession|Notes|Témoin2 nom|Prénoms|Age|Profession|Notes|Témoin3 nom|Prénoms|Age|Profession|Notes|Témoin4 nom|Prénoms|Age|Profession|Notes|Note relevé|DateCréé|DateModif|Lieu|Lieu-dit, paroisse|Source|Clé unique|Date naiss répu|Date naiss répu2|Conjoint décédé|Sexe conjoint|Père nom|Père décédé|Père âge|Père profession|Père date décès|Père lieu décès|Père note|Mère décédée|Mère âge|Mère profession|Mère date décès|Mère lieu décès|Mère note|Père2 nom|Père2 décédé|Père2 âge|Père2 profession|Père2 date décès|Père2 lieu décès|Père2 note|Mère2 décédée|Mère2 âge|Mère2 profession|Mère2 date décès|Mère2 lieu décès|Mère2 note|Veuvage Nom|Veuvage prénoms|Veuvage profession|Veuvage date décès|Veuvage lieu décès|Veuvage Notes|Veuvage2 Nom|Veuvage2 prénoms|Veuvage2 profession|Veuvage2 date décès|Veuvage2 lieu décès|Veuvage2 notes" & CStr(IIf(typ = 3, "|Veuvage3 Nom|Veuvage3 prénoms|Veuvage3 profession|Veuvage3 date décès|Veuvage3 lieu décès|Veuvage3 notes", "")), "|", vbTab, , , CompareMethod.Text))
@@ -205,6 +205,8 @@ Partial Friend Class Ecran
         If EnregistrerActe() Then
             If Len(nomFichier2) = 0 Then nomFichier2 = Strings.Left(nomFichier, Len(nomFichier) - 3) & "TMT"
             MenuEnreg_Click(MenuEnreg, New EventArgs)
+            ' A save that failed or was cancelled leaves the register modified or its file missing.
+            If modifFichier Or Not File.Exists(nomFichier2) Then Exit Sub
 
             texteFichier = texteVide
             texteFichier += "MIME-Version: 1.0" & vbCrLf

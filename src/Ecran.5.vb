@@ -43,12 +43,12 @@ Partial Class Ecran
             'on écrit le résultat dans un fichier CSV
             Try
                 ' False overwrites any existing file rather than appending.
-                Dim sw As New StreamWriter(f, False, System.Text.Encoding.Default)
-                sw.WriteLine(Replace("Année|nb actes", "|", vbTab))
-                For boucle = MinAnnee To MaxAnnee
-                    sw.WriteLine(boucle.ToString & vbTab & NbActesParAnnee(boucle).ToString)
-                Next
-                sw.Close()
+                Using sw As New StreamWriter(f, False, System.Text.Encoding.Default)
+                    sw.WriteLine(Replace("Année|nb actes", "|", vbTab))
+                    For boucle = MinAnnee To MaxAnnee
+                        sw.WriteLine(boucle.ToString & vbTab & NbActesParAnnee(boucle).ToString)
+                    Next
+                End Using
 
             Catch ex As Exception
                 ' And evaluates both sides, and the locked-file message needs both to hold.
@@ -57,6 +57,8 @@ Partial Class Ecran
                 Else
                     MessageBox.Show("Une erreur système est survenue pendant l'enregistrement du fichier." & vbNewLine & vbNewLine & ex.Message, "Erreur système", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
+                ' The file is not opened after an error.
+                Exit Sub
             End Try
 
             Application.DoEvents()

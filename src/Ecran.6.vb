@@ -319,8 +319,10 @@ Partial Friend Class Ecran
             W.Write("}}}")
             W.Close()
             Application.DoEvents()
+            LanceFichier(texteVide, FichRTF, True, False)
 
         Catch ex As Exception
+            If W IsNot Nothing Then W.Close()
             If TypeOf ex Is IOException And Err.Number = 57 Then
                 MessageBox.Show("Le fichier " & FichRTF & " à enregistrer est déjà ouvert et verrouillé par un autre logiciel. Veuillez d'abord le fermer puis revenir ici pour l'enregistrer.", "Erreur système", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
@@ -330,8 +332,6 @@ Partial Friend Class Ecran
 
         ' Reached on both the success and error paths.
         Me.Cursor = Cursors.Default
-        ' This also runs after an error, because the Catch does not leave the method.
-        LanceFichier(texteVide, FichRTF, True, False)
 
     End Sub
 

@@ -98,6 +98,7 @@ Partial Friend Class Ecran
             Case Else
                 keyAscii = 0
         End Select
+        e.KeyChar = Chr(keyAscii)
         If keyAscii > 0 Then
         End If
     End Sub
@@ -218,11 +219,13 @@ Partial Friend Class Ecran
                 ' Adds days to the OLE Automation date that anRevol gives for the Republican year,
                 ' counting 30 days per month and starting from day 1. For example, "5/br/3" gives
                 ' anRevol(3) + 1*30 + 5 - 1. Complementary days ("jc", index 12) begin 360 days
-                ' into the year.
-                eventSender_.Text = FormatDateTime(DateTime.FromOADate(anRevol(Val(Mid(str_sav, InStrRev(str_sav, slash) + 1))) + boucle * 30 + Val(Microsoft.VisualBasic.Left(str_sav, InStr(str_sav, slash) - 1)) - 1), DateFormat.ShortDate)
-                ' Rebuilds the Republican text with the full month name from moisRevol, so the
-                ' label shows the normalised form even when an abbreviation was typed.
-                str_sav = Microsoft.VisualBasic.Left(str_sav, InStr(str_sav, slash)) & moisRevol(boucle + 1) & Mid(str_sav, InStrRev(str_sav, slash))
+                ' into the year. An unknown month leaves the text as typed.
+                If Not TraitErr Then
+                    eventSender_.Text = FormatDateTime(DateTime.FromOADate(anRevol(Val(Mid(str_sav, InStrRev(str_sav, slash) + 1))) + boucle * 30 + Val(Microsoft.VisualBasic.Left(str_sav, InStr(str_sav, slash) - 1)) - 1), DateFormat.ShortDate)
+                    ' Rebuilds the Republican text with the full month name from moisRevol, so the
+                    ' label shows the normalised form even when an abbreviation was typed.
+                    str_sav = Microsoft.VisualBasic.Left(str_sav, InStr(str_sav, slash)) & moisRevol(boucle + 1) & Mid(str_sav, InStrRev(str_sav, slash))
+                End If
             End If
         End If
         ' The text differs only after a Republican conversion. The typed form is kept in a label
@@ -253,9 +256,10 @@ Partial Friend Class Ecran
             "Veuillez resaisir la date au format JJ/MM/AAAA ou AAAA ou JJ/RRRR/AA.", vbCritical, "Date erronée")
             eventSender_.Focus()
         End If
-        ' The age check uses the first letter of nomFichier. Person 1 is checked for every file
-        ' not starting with "N". Person 2 is also checked when the file starts with "M".
-        If (Microsoft.VisualBasic.Left(nomFichier, 1) <> "N" AndAlso Not AgeCoherent(1)) Or (Microsoft.VisualBasic.Left(nomFichier, 1) = "M" AndAlso Not AgeCoherent(2)) Then
+        ' The age check uses the first letter of the file name, past its folder. Person 1 is
+        ' checked for every file not starting with "N". Person 2 is also checked when the file
+        ' starts with "M".
+        If (Mid(nomFichier, InStrRev(nomFichier, antislash) + 1, 1) <> "N" AndAlso Not AgeCoherent(1)) Or (Mid(nomFichier, InStrRev(nomFichier, antislash) + 1, 1) = "M" AndAlso Not AgeCoherent(2)) Then
             MessageBox.Show("Les dates ne concordent pas avec l'âge.", "Incohérence de dates", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub
@@ -264,12 +268,12 @@ Partial Friend Class Ecran
         If MsgBox("Voulez-vous vraiment supprimer ce relevé ?", vbCritical + vbYesNo, "Supprimer") = vbYes Then
             Dim num% = Val(NumAct.Text)
             TabActes.RemoveAt(num)
-            ' After removal the previous record is loaded. When record 1 was removed, nothing is
-            ' reloaded.
+            ' After removal the previous record is loaded; when record 1 was removed, the one now
+            ' in its place.
             If num > 1 Then
                 num -= 1
-                ChargeActe(num)
             End If
+            ChargeActe(num)
             BoutonVaDernier.Text = Val(BoutonVaDernier.Text) - 1
             modifFichier = True
         End If
@@ -376,9 +380,8 @@ Partial Friend Class Ecran
             AjouteDansListe(TemNom2, combo.Text)
             AjouteDansListe(TemNom3, combo.Text)
             AjouteDansListe(TemNom4, combo.Text)
-            ' The previous values that the links compare against are updated only for typ 1 and
-            ' typ 2.
-            If typ = 1 Or typ = 2 Then
+            ' The previous values that the links compare against are updated for typ 1, 2 and 3.
+            If typ = 1 Or typ = 2 Or typ = 3 Then
                 If eventSender.Equals(Nom1) Then
                     Nom1Old = combo.Text
                 ElseIf eventSender.Equals(Nom2) Then

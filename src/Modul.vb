@@ -167,7 +167,7 @@ Module Modul
                     For k = UBound(tablo) To m + 1 Step -1
                         tablo(k) = tablo(k - 1)
                     Next
-                    tablo(m + 1) = Mid(tablo(m), pos + 1)
+                    tablo(m + 1) = Mid(tablo(m), pos + CInt(IIf(typ = 1, 2, 1)))
                     tablo(m) = Left(tablo(m), pos - 1)
                 End If
                 m = m + 1
@@ -460,10 +460,10 @@ Module Modul
                 calcul = anActe - anNais
                 ' A birth year one after the act year counts as age 0.
                 If calcul = -1 Then : calcul = 0 : End If
-                ' The bounds are at least 14 when nomFichier starts with M, no upper bound when it
-                ' starts with N, and at most 130 otherwise. They are tested on the plain year
-                ' difference, before the birthday correction.
-                If calcul >= IIf(Left(nomFichier, 1) = "M", 14, 0) And (Left(nomFichier, 1) = "N" OrElse calcul <= 130) Then
+                ' The bounds are at least 14 when the file name, past its folder, starts with M, no
+                ' upper bound when it starts with N, and at most 130 otherwise. They are tested on
+                ' the plain year difference, before the birthday correction.
+                If calcul >= IIf(Mid(nomFichier, InStrRev(nomFichier, antislash) + 1, 1) = "M", 14, 0) And (Mid(nomFichier, InStrRev(nomFichier, antislash) + 1, 1) = "N" OrElse calcul <= 130) Then
                     If datNais Like "##/##/####" And datActe Like "##/##/####" Then
                         ' One year is taken off when the act's MMdd comes before the birth's. Born
                         ' 15/06/1820 with the act on 10/03/1850, 310 < 615, so 30 becomes 29.
@@ -890,7 +890,7 @@ DossierErreur:
     ''' and Dernier conjoint. TabActes(0) must exist.
     ''' </summary>
     Friend Sub FichierOuvert(ByVal k As Integer)
-        If Accueil.TypeActe.SelectedIndex = -1 Then : Accueil.TypeActe.SelectedIndex = 2 * (k - 1) : End If
+        If Accueil.TypeActe.SelectedIndex = -1 Then : Accueil.TypeActe.SelectedIndex = k - 1 : End If
         Dim KestAcquisitif As Boolean = (k = 1)
         Dim KestParitif As Boolean = (k = 2)
         Dim KestDeces As Boolean = (k = 3)
@@ -1169,7 +1169,7 @@ DossierErreur:
         ' DateMAJ holds the next check day as a yyyyMMdd number. Adding 100 moves the month on by
         ' one, so MMdd 0115 becomes 0215; from month 12 it gives month 13, which still compares as
         ' later. An argument ending ".ZENRAZO TMT" skips the check.
-        If CInt(ligne) >= CInt(My.Settings("DateMAJ")) And UCase(Right(nomFichier, 8)) <> ".ZENRAZO TMT" Then
+        If CInt(ligne) >= CInt(My.Settings("DateMAJ")) And UCase(Right(nomFichier, 12)) <> ".ZENRAZO TMT" Then
             My.Settings("DateMAJ") = CStr(CInt(ligne) + 100)
             My.Settings.Save()
             If MessageBox.Show(My.Application.Info.AssemblyName + " va maintenant vérifier l'existence d'une mise à jour sur internet." + vbCrLf + "Vérifiez que votre ordinateur est connecté à internet avant de cliquer sur OK." + vbCrLf + "Veuillez ensuite relancer " + My.Application.Info.AssemblyName + point, _
@@ -1299,12 +1299,12 @@ DossierErreur:
             boucle = InStr(UCase(nomFichier), ".TM ") + InStr(UCase(nomFichier), ".ZENRAZO ")
 
             ' An argument containing ".TM " or ".ZENRAZO " names an input file and an output file, and
-            ' the window stays hidden. "C:\x\N12345.tm C:\x\N12345.tmt" splits into nomFichier
-            ' "C:\x\N12345.tm" and nomFichier2 "C:\x\N12345.tmt".
+            ' the window stays hidden. The two part at the marker's space: "C:\x\N12345.tm
+            ' C:\x\N12345.tmt" splits into nomFichier "C:\x\N12345.tm" and nomFichier2 "C:\x\N12345.tmt".
             If boucle > 0 Then
                 .Hide()
-                nomFichier2 = Trim(Mid(nomFichier, boucle + 4))
-                nomFichier = Trim(Left(nomFichier, boucle + 3))
+                nomFichier2 = Trim(Mid(nomFichier, InStr(boucle, nomFichier, espace)))
+                nomFichier = Trim(Left(nomFichier, InStr(boucle, nomFichier, espace)))
             Else
                 .Show()
             End If
@@ -1973,12 +1973,12 @@ pb:
                 Else
                     ' A zero character in the day or month marks a year-only date, stored with
                     ' hour 1 as elsewhere in this module. A zero month puts "le <day>" at the top
-                    ' of the notes.
+                    ' of the notes, and a month from 1 to 12 its name.
                     Acte.Dat = DateAdd(DateInterval.Hour, 1, DateSerial(Acte.Annee, 1, 1))
                     If Mid(ligne, 2, 1) = vbNullChar Then
                         Acte.InfoEv = "le " + CStr(Asc(Left(ligne, 1))) & IIf(Len(Acte.InfoEv) > 0, vbCrLf & Acte.InfoEv, texteVide)
                     End If
-                    If Not Left(ligne, 1) = vbNullChar + CStr(Asc(Mid(ligne, 2, 1))) > 12 Then
+                    If Not (Mid(ligne, 2, 1) = vbNullChar Or Asc(Mid(ligne, 2, 1)) > 12) Then
                         Acte.InfoEv = moisGreg(Asc(Mid(ligne, 2, 1))) & IIf(Len(Acte.InfoEv) > 0, vbCrLf & Acte.InfoEv, texteVide)
                     End If
                 End If

@@ -167,7 +167,7 @@ Friend Class RechRemp
                  Or correspPhon _
                     And (TabActes(boucle).NomPhon = PhonRech Or TabActes(boucle).NomPhon2 = PhonRech _
                     Or TabActes(boucle).Pere.Nom = NomRech Or TabActes(boucle).Mere.Nom = NomRech _
-                    Or TabActes(boucle).Veuvage1.Nom = NomRech Or TabActes(boucle).Mere2.Nom = NomRech _
+                    Or TabActes(boucle).Veuvage1.Nom = NomRech Or TabActes(boucle).Pere2.Nom = NomRech Or TabActes(boucle).Mere2.Nom = NomRech _
                     Or TabActes(boucle).Veuvage2.Nom = NomRech _
                     Or TabActes(boucle).Temoin1.Nom = NomRech Or TabActes(boucle).Temoin2.Nom = NomRech _
                     Or TabActes(boucle).Temoin3.Nom = NomRech Or TabActes(boucle).Temoin4.Nom = NomRech) _

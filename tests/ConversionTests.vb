@@ -13,8 +13,8 @@ Public Class ConversionTests
         Champ(Text.Encoding.ASCII.GetBytes(texte))
     End Sub
 
-    ''' <summary>Writes M57463.tm in the folder: two records and the notes.</summary>
-    Friend Shared Function FichierTM(dossier As String) As String
+    ''' <summary>Writes M57463.tm in the folder: two records and the notes; the second in the month given.</summary>
+    Friend Shared Function FichierTM(dossier As String, Optional mois As Byte = 3) As String
         Octets.Clear()
         Octets.AddRange({2, 0, 0, 0, 0, 0})
         For Each c In {"MARTIN", "Pierre (25)", "Jean, WEBER Anne"} : Champ(c) : Next
@@ -26,7 +26,7 @@ Public Class ConversionTests
         For Each c In {"voisin", "", "", ""} : Champ(c) : Next
         Octets.AddRange({0, 0})
         For Each c In {"DUPONT", "Louis", "", "", "", "", "HENRION", "Marie", "", "", "", ""} : Champ(c) : Next
-        Champ(12, 3, &H1C, 7)
+        Champ(12, mois, &H1C, 7)
         For Each c In {"", "", "", ""} : Champ(c) : Next
         Octets.AddRange({27, 0, 0})
         Champ("mariages")
@@ -54,6 +54,12 @@ Public Class ConversionTests
                    Assert.False(modifFichier)
                End Sub)
         VerifieTMT(tmt)
+        ' A date with no month: its day goes to the top of the notes, and nothing else.
+        dossier = Programme.Vierge()
+        Ui.Run(Sub()
+                   Assert.True(TMAO2ZENRAZO(FichierTM(dossier, 0), IO.Path.Combine(dossier, "M57463.tmt"), False))
+                   Assert.Equal("le 12", TabActes(2).InfoEv)
+               End Sub)
     End Sub
 
     Private Shared Sub VerifieTMT(tmt As String)

@@ -78,6 +78,22 @@ Public Class ExportsTests
         Dim texte = IO.File.ReadAllText(chemin, Ansi)
         Assert.Contains(vbTab & "MARTINEZ" & vbTab & "Paul" & vbTab, texte)
         Assert.DoesNotContain("MARTIN" & vbTab, texte)
+        ' On a marriage register, the whole-field sound search also reads the bride's father.
+        Programme.Ouvre("M57463.tmt")
+        Ui.Run(Sub()
+                   Programme.Tape(Programme.Fenetre.NomPere2, "lambert", "Nom_KeyPress", "Nom_Leave")
+                   Programme.Fenetre.MenuRechRemp.PerformClick()
+               End Sub,
+               Ui.Avec("Chercher-Remplacer", Sub(f)
+                                                 r = CType(f, RechRemp)
+                                                 r.TextRech.Text = "LAMBERT"
+                                                 r.OptionCorrespTout.Checked = True
+                                                 r.OptionCorrespPhon.Checked = True
+                                                 r.BoutonChercher.PerformClick()
+                                                 trouves = r.LabelNb.Text
+                                                 f.Close()
+                                             End Sub))
+        Assert.Equal("1 actes trouvés", trouves)
     End Sub
 
     <Fact>
@@ -135,6 +151,18 @@ Public Class ExportsTests
         Assert.Contains("--" & limite & vbCrLf & "Content-Type: text/plain;" & vbCrLf & " name=""N57463.tmt""", eml)
         Assert.Contains(IO.File.ReadAllText(chemin, Ansi), eml)
         Assert.EndsWith("--" & limite & "--" & vbCrLf & vbCrLf, eml)
+        ' A new register, in a program just started, whose file is already there: the save is
+        ' cancelled, and nothing is sent.
+        Dim dossier = Programme.Nouveau(0, "Metz 57463")
+        Programme.Copie("N57463.tmt", dossier)
+        Ui.Run(Sub()
+                   Programme.Fenetre.nouveauFichier = True
+                   Programme.Fenetre.DateActe.Text = "01/02/1830"
+                   Programme.Fenetre.Prenoms1.Text = "Paul"
+                   modifFiche = True
+                   Programme.Fenetre.MenuEnvoi.PerformClick()
+               End Sub, Ui.Fichier("", "Enregistrer"))
+        Assert.Empty(IO.Directory.GetFiles(dossier, "*.eml"))
     End Sub
 
 End Class

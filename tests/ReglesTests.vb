@@ -17,6 +17,7 @@ Public Class ReglesTests
                    Assert.Equal({"19/09/1794", "3/comp/2"}, {e.DateActe.Text, e.LabelDateRepu.Text})
                    e.DateActe.Text = "5/xx/3"
                    Programme.Gere("Date_Leave", e.DateActe)
+                   Assert.Equal("5/xx/3", e.DateActe.Text)
                End Sub, Ui.Bouton(DialogResult.OK, "Date erronée"))
     End Sub
 
@@ -61,6 +62,15 @@ Public Class ReglesTests
                    Assert.False(AgeCoherent(1))
                    Programme.Gere("Age_Leave", e.Age1)
                End Sub, Ui.Bouton(DialogResult.OK, "Incohérence de dates"))
+        ' A register opened from its folder: the letter of its name still gives the marriage bound.
+        Programme.Ouvre("M57463.tmt")
+        Ui.Run(Sub()
+                   Dim e = Programme.Fenetre
+                   e.DateActe.Text = "10/03/1850"
+                   e.DateNais1.Text = "1840"
+                   e.Age1.Text = ""
+                   Assert.False(AgeCoherent(1))
+               End Sub)
     End Sub
 
 End Class

@@ -69,6 +69,17 @@ Public Class SaisieTests
                    Assert.Equal("Ascendance adhérent", a.TypeActe.Text)
                    Assert.Equal("DUPONT", TabActes(1).Sujet.Nom)
                End Sub)
+        ' Infos closed with the member number cleared: the dialog stays until it is given.
+        Ui.Run(Sub() Programme.Fenetre.MenuInfos.PerformClick(),
+               Ui.Avec("Informations", Sub(f)
+                                           a.NumAdh.Text = ""
+                                           Dim fermeture As New FormClosingEventArgs(CloseReason.UserClosing, False)
+                                           GetType(Accueil).GetMethod("Accueil_FormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {a, fermeture})
+                                           Assert.True(fermeture.Cancel)
+                                           a.NumAdh.Text = "42"
+                                           a.BoutonOK.PerformClick()
+                                       End Sub),
+               Ui.Bouton(DialogResult.OK, "numéro d'adhérent"))
     End Sub
 
     <Fact>
@@ -129,6 +140,9 @@ Public Class SaisieTests
                    Assert.Equal("1", e.NumAct.Text)
                    Programme.Gere("NumAct_KeyPress", e.NumAct, New KeyPressEventArgs("+"c))
                    Assert.Equal("Marie", e.Prenoms1.Text)
+                   Dim lettre As New KeyPressEventArgs("x"c)
+                   Programme.Gere("NumAct_KeyPress", e.NumAct, lettre)
+                   Assert.Equal(vbNullChar, lettre.KeyChar.ToString())
                    e.NumAct.Text = "3"
                    Assert.Equal("Pierre", e.Prenoms1.Text)
                    e.BoutonDupliquer.PerformClick()
@@ -144,6 +158,12 @@ Public Class SaisieTests
                    Assert.Equal("Jean", Programme.Fenetre.Prenoms1.Text)
                    Assert.Equal("4", Programme.Fenetre.BoutonVaDernier.Text)
                    Assert.True(modifFichier)
+               End Sub)
+        ' Record 1 deleted, the one now in its place is shown.
+        Ui.Run(Sub() Programme.Fenetre.BoutonSuppr.PerformClick(), Ui.Bouton(DialogResult.Yes, "supprimer ce relevé"))
+        Ui.Run(Sub()
+                   Assert.Equal("Pierre", TabActes(1).Sujet.Prenoms)
+                   Assert.Equal("Pierre", Programme.Fenetre.Prenoms1.Text)
                End Sub)
     End Sub
 
@@ -189,6 +209,16 @@ Public Class SaisieTests
                End Sub)
         Assert.Contains(vbTab & "Anne Louise" & vbTab, IO.File.ReadAllText(chemin, Text.Encoding.GetEncoding(1252)))
         Assert.Contains(vbTab & "Anne Marie" & vbTab, IO.File.ReadAllText(chemin.Replace(".tmt", "_bak.tmt"), Text.Encoding.GetEncoding(1252)))
+        ' A backup saved asks for a name; given with the program's own extension, the acts are written in its binary form.
+        Dim bak = chemin.Replace("N57463.tmt", "N57463-2_bak.tmt"), binaire = chemin.Replace("N57463.tmt", "N57463-2.zenrazo")
+        IO.File.Copy(IO.Path.Combine(Programme.Donnees, "N57463.tmt"), bak)
+        Programme.Rouvre(bak)
+        Ui.Run(Sub() Programme.Fenetre.MenuEnreg.PerformClick(),
+               Ui.Avec("Sauvegarde", Sub(boite)
+                                         Ui.Tous(boite).OfType(Of TextBox).First().Text = binaire
+                                         Ui.Tous(boite).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                     End Sub))
+        Assert.True(New IO.FileInfo(binaire).Length > 0)
     End Sub
 
     <Fact>
