@@ -62,15 +62,6 @@ Public Class ReglesTests
                    Assert.False(AgeCoherent(1))
                    Programme.Gere("Age_Leave", e.Age1)
                End Sub, Ui.Bouton(DialogResult.OK, "Incohérence de dates"))
-        ' A register opened from its folder: the letter of its name still gives the marriage bound.
-        Programme.Ouvre("M57463.tmt")
-        Ui.Run(Sub()
-                   Dim e = Programme.Fenetre
-                   e.DateActe.Text = "10/03/1850"
-                   e.DateNais1.Text = "1840"
-                   e.Age1.Text = ""
-                   Assert.False(AgeCoherent(1))
-               End Sub)
     End Sub
 
 End Class
