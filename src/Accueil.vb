@@ -100,7 +100,7 @@ Friend Class Accueil
 
     Private Sub BoutonOK_Click(eventSender As Object, eventArgs As EventArgs) Handles BoutonOK.Click
         Dim nouvActe As New ActeType
-        Dim NomTemporaire As String
+        Dim codeCommune As String
         Dim NouveauFichier As Boolean
 
         ' A new file is needed unless the type is index 6 or the last five characters of the
@@ -183,17 +183,17 @@ Friend Class Accueil
         Ecran.SousLieuActe.Items.Add("")
         ' The backslash prefix makes sure one is always found. The five characters after it and
         ' the type letter are the town code.
-        NomTemporaire = Mid$(antislash & nomFichier, InStrRev(antislash & nomFichier, antislash, , CompareMethod.Text) + 2, 5)
+        codeCommune = Mid$(antislash & nomFichier, InStrRev(antislash & nomFichier, antislash, , CompareMethod.Text) + 2, 5)
         For Each ligne In Commune.Items
             ' Only items whose last nine characters contain that code are kept as sub-localities.
-            If InStr(Strings.Right(ligne, 9), NomTemporaire, CompareMethod.Text) > 0 Then
+            If InStr(Strings.Right(ligne, 9), codeCommune, CompareMethod.Text) > 0 Then
                 Ecran.SousLieuActe.Items.Add(Strings.Left(ligne, InStrRev(ligne, espace, , CompareMethod.Text) - 1))
             End If
         Next
         If lieuDit IsNot Nothing Then
             For Each ligne In lieuDit
                 ' Each lieuDit line reads "code<Tab>name". Empty lines are skipped.
-                If Len(ligne) > 0 AndAlso Strings.Left(ligne, InStr(ligne, Chr(9), CompareMethod.Text) - 1) = NomTemporaire Then
+                If Len(ligne) > 0 AndAlso Strings.Left(ligne, InStr(ligne, Chr(9), CompareMethod.Text) - 1) = codeCommune Then
                     Ecran.SousLieuActe.Items.Add(Mid$(ligne, InStr(ligne, Chr(9), CompareMethod.Text) + 1))
                 End If
             Next

@@ -13,19 +13,19 @@ Partial Friend Class Ecran
         sender As Object, e As EventArgs) Handles AgePere1.Leave,
                 AgeMere1.Leave, AgePere2.Leave, AgeMere2.Leave
 
-        Dim tempcombo As TextBox
-        tempcombo = CType(sender, TextBox)
-        If Len(tempcombo.Text) > 0 Then
-            If tempcombo Is AgePere1 Then
+        Dim boite As TextBox
+        boite = CType(sender, TextBox)
+        If Len(boite.Text) > 0 Then
+            If boite Is AgePere1 Then
                 ProfPere1.Focus()
 
-            ElseIf tempcombo Is AgeMere1 Then
+            ElseIf boite Is AgeMere1 Then
                 ProfMere1.Focus()
 
-            ElseIf tempcombo Is AgePere2 Then
+            ElseIf boite Is AgePere2 Then
                 ProfPere2.Focus()
 
-            ElseIf tempcombo Is AgeMere2 Then
+            ElseIf boite Is AgeMere2 Then
                 ProfMere2.Focus()
 
             End If

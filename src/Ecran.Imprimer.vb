@@ -9,7 +9,7 @@ Partial Friend Class Ecran
     Private Sub MenuImprim_Click(sender As Object, e As EventArgs) Handles MenuImprim.Click
 
         Dim I As Integer
-        Dim C, N, M As Boolean
+        Dim estNaissance, estDeces, estMariage As Boolean
         Dim J As Integer
         Dim L As Integer
         Dim FichRTF As String
@@ -20,13 +20,12 @@ Partial Friend Class Ecran
         ' If saving fails, nothing is exported.
         If Not EnregistrerActe() Then Exit Sub
 
-        ' The first letter of the file name picks the register. N sets C (births), M sets M
-        ' (marriages) and D sets N (deaths). Option Compare Text makes these tests
-        ' case-insensitive.
+        ' The first letter of the file name picks the register: N births, M marriages and D
+        ' deaths. Option Compare Text makes these tests case-insensitive.
         Fic = Mid(nomFichier, InStrRev(nomFichier, antislash) + 1)
-        C = Strings.Left(Fic, 1) = "N"
-        M = Strings.Left(Fic, 1) = "M"
-        N = Strings.Left(Fic, 1) = "D"
+        estNaissance = Strings.Left(Fic, 1) = "N"
+        estMariage = Strings.Left(Fic, 1) = "M"
+        estDeces = Strings.Left(Fic, 1) = "D"
         ' Swaps the last three characters for "rtf", so "N1750.xml" becomes "N1750.rtf". Names of
         ' three characters or fewer are kept unchanged.
         If Len(Fic) > 3 Then FichRTF = Strings.Left(Fic, Len(Fic) - 3) & "rtf" Else FichRTF = Fic
@@ -64,9 +63,9 @@ Partial Friend Class Ecran
 
             ' titre
             ligne = texteVide
-            ' ligne is not declared in this method. Any other initial letter gives "Ascendance
-            ' adhérent", which starts with "A" and so is not prefixed at 59.
-            If C Then ligne = "naissance" Else If M Then ligne = "mariage" Else If N Then ligne = "décès" Else ligne = "Ascendance adhérent"
+            ' Any other initial letter gives "Ascendance adhérent", which starts with "A" and so is
+            ' not prefixed.
+            If estNaissance Then ligne = "naissance" Else If estMariage Then ligne = "mariage" Else If estDeces Then ligne = "décès" Else ligne = "Ascendance adhérent"
             If Strings.Left(ligne, 1) <> "A" Then ligne = "\qc Table des actes de " & ligne
             W.Write(ligne & "\par ")
 
@@ -81,8 +80,8 @@ Partial Friend Class Ecran
             'boucle acte
             For boucle = 1 To TabActes.Count - 1
 
-                ' Index 0 is not an act. It only supplies the title name at 45, 51 and 53, which
-                ' is why the total at 272 is Count - 1.
+                ' Index 0 is not an act. It only supplies the title name, which is why the total
+                ' after the acts is Count - 1.
                 W.Write("{\fs8{\par \brdrb\brdrs\par }\par }\keep ") ': début bloc acte
 
                 ' prépa
@@ -97,7 +96,7 @@ Partial Friend Class Ecran
                 With TabActes(boucle)
 
                     ' sujet
-                    tablo(L) = .Sujet.Nom & espace & .Sujet.Prenoms & IIf(C And Len(.Sexe) > 0, " (" & .Sexe & ")", "") & _
+                    tablo(L) = .Sujet.Nom & espace & .Sujet.Prenoms & IIf(estNaissance And Len(.Sexe) > 0, " (" & .Sexe & ")", "") & _
                                         IIf(Len(.Sujet.Age) > 0, espace & parentheseOuvrante & .Sujet.Age & parentheseFermante, texteVide)
                     L = L + 1
                     ' A date whose year is 100 or less counts as absent, which covers the default
@@ -124,7 +123,7 @@ Partial Friend Class Ecran
                                         IIf(Len(.Veuvage1.DateDeces) > 0, virgule & espace & croixFeu & .Veuvage1.DateDeces & IIf(Len(.Veuvage1.LieuDeces) > 0, espace & .Veuvage1.LieuDeces, texteVide), texteVide) & _
                                         IIf(Len(.Veuvage1.Info) > 0 And Len(.Veuvage1.Prenoms) > 0, virgule & espace & .Veuvage1.Info, .Veuvage1.Info)
                         L = L + 1
-                        If N Then
+                        If estDeces Then
                             If Len(.Veuvage2.Nom) + Len(.Veuvage2.Prenoms) + Len(.Veuvage2.Info) > 0 Then
                                 tablo(L) = veuv & "2 " & _
                                                 .Veuvage2.Nom & espace & .Veuvage2.Prenoms & _
@@ -179,7 +178,7 @@ Partial Friend Class Ecran
                         L = L + 1
                     End If
                     ' The spouse's birth is printed only for marriage registers.
-                    If M And (Year(.NaisDate2) > 100 Or Len(.NaisLieu2) > 0) Then
+                    If estMariage And (Year(.NaisDate2) > 100 Or Len(.NaisLieu2) > 0) Then
                         TableauImpr2(L) = parentheseOuvrante & symbNais & DateTexte(.NaisDate2, False) & IIf(Len(.NaisLieu2) > 0, espace, texteVide) & .NaisLieu2 & parentheseFermante
                         L = L + 1
                     End If
@@ -193,7 +192,7 @@ Partial Friend Class Ecran
                     End If
 
                     ' veuve
-                    If Not N Then
+                    If Not estDeces Then
                         If Len(.Veuvage2.Nom) + Len(.Veuvage2.Prenoms) + Len(.Veuvage2.Info) > 0 Then
                             TableauImpr2(L) = veuv & espace & _
                                             .Veuvage2.Nom & espace & .Veuvage2.Prenoms & _
@@ -225,7 +224,7 @@ Partial Friend Class Ecran
                     End If
 
                     ' mère sans conjoint
-                    If N And Len(.Pere.Nom) + Len(.Pere.Prenoms) = 0 And Len(.Mere.Nom) + Len(.Mere.Prenoms) > 0 Then
+                    If estDeces And Len(.Pere.Nom) + Len(.Pere.Prenoms) = 0 And Len(.Mere.Nom) + Len(.Mere.Prenoms) > 0 Then
                         TableauImpr2(L) = "mère : " & .Mere.Nom & espace & .Mere.Prenoms
                         If Len(.Mere.Age) > 0 Then TableauImpr2(L) += espace & parentheseOuvrante & .Mere.Age & parentheseFermante
                         If Len(.Mere.Profession) > 0 Then TableauImpr2(L) += virgule & espace & .Mere.Profession

@@ -177,14 +177,14 @@ Partial Friend Class Ecran
 
     Private Sub Date_Leave(eventSender As Object, eventArgs As EventArgs) Handles _
         DateActe.Leave, DateNais1.Leave, DateNais2.Leave, DateDecesVeuv1.Leave, DateDecesVeuv2.Leave, DateDecesMere1.Leave, DateDecesPere1.Leave, DateDecesMere2.Leave, DateDecesPere2.Leave
-        Dim eventSender_ As TextBox = eventSender
-        Dim str_sav$ = eventSender_.Text
+        Dim champ As TextBox = eventSender
+        Dim saisie$ = champ.Text
         Dim TraitErr As Boolean = False
-        If Not (str_sav Like "####" Or str_sav Like "#*/#*/####") Then
+        If Not (saisie Like "####" Or saisie Like "#*/#*/####") Then
             ' One-digit years are always accepted as Republican. Two-digit years are accepted only
             ' up to 14, so a short Gregorian year is not converted by mistake.
-            If str_sav Like "#*/??*/#" Or (str_sav Like "#*/??*/##" And Val(Microsoft.VisualBasic.Right(str_sav, 2)) <= 14) Then
-                Dim mois$ = Mid(str_sav, InStr(str_sav, slash) + 1, InStr(5, str_sav, slash) - InStr(str_sav, slash) - 1)
+            If saisie Like "#*/??*/#" Or (saisie Like "#*/??*/##" And Val(Microsoft.VisualBasic.Right(saisie, 2)) <= 14) Then
+                Dim mois$ = Mid(saisie, InStr(saisie, slash) + 1, InStr(5, saisie, slash) - InStr(saisie, slash) - 1)
                 ' Each month matches either its moisRevol name or a two-letter abbreviation.
                 ' boucle is the month's zero-based position in the Republican year.
                 If mois = moisRevol(1) Or mois = "vr" Then
@@ -221,40 +221,40 @@ Partial Friend Class Ecran
                 ' anRevol(3) + 1*30 + 5 - 1. Complementary days ("jc", index 12) begin 360 days
                 ' into the year. An unknown month leaves the text as typed.
                 If Not TraitErr Then
-                    eventSender_.Text = FormatDateTime(DateTime.FromOADate(anRevol(Val(Mid(str_sav, InStrRev(str_sav, slash) + 1))) + boucle * 30 + Val(Microsoft.VisualBasic.Left(str_sav, InStr(str_sav, slash) - 1)) - 1), DateFormat.ShortDate)
+                    champ.Text = FormatDateTime(DateTime.FromOADate(anRevol(Val(Mid(saisie, InStrRev(saisie, slash) + 1))) + boucle * 30 + Val(Microsoft.VisualBasic.Left(saisie, InStr(saisie, slash) - 1)) - 1), DateFormat.ShortDate)
                     ' Rebuilds the Republican text with the full month name from moisRevol, so the
                     ' label shows the normalised form even when an abbreviation was typed.
-                    str_sav = Microsoft.VisualBasic.Left(str_sav, InStr(str_sav, slash)) & moisRevol(boucle + 1) & Mid(str_sav, InStrRev(str_sav, slash))
+                    saisie = Microsoft.VisualBasic.Left(saisie, InStr(saisie, slash)) & moisRevol(boucle + 1) & Mid(saisie, InStrRev(saisie, slash))
                 End If
             End If
         End If
         ' The text differs only after a Republican conversion. The typed form is kept in a label
         ' for the record date. For a birth date it is kept only if the matching note does not
         ' already contain it.
-        If str_sav <> eventSender_.Text Then
-            If eventSender_.Equals(DateActe) Then
-                LabelDateRepu.Text = str_sav
+        If saisie <> champ.Text Then
+            If champ.Equals(DateActe) Then
+                LabelDateRepu.Text = saisie
             End If
-            If eventSender_.Equals(DateNais1) And InStr(Note1.Text, str_sav) = 0 Then
-                LabelDateNaisRepu.Text = str_sav
+            If champ.Equals(DateNais1) And InStr(Note1.Text, saisie) = 0 Then
+                LabelDateNaisRepu.Text = saisie
             End If
-            If eventSender_.Equals(DateNais2) And InStr(Note2.Text, str_sav) = 0 Then
-                LabelDateNaisRepu2.Text = str_sav
+            If champ.Equals(DateNais2) And InStr(Note2.Text, saisie) = 0 Then
+                LabelDateNaisRepu2.Text = saisie
             End If
-            str_sav = eventSender_.Text
+            saisie = champ.Text
         End If
         ' Complete dates are reformatted to the short date format. A year alone, or a date with
         ' "?", is left as typed. Only the record date reports an error for anything else.
-        If IsDate(str_sav) Then
-            eventSender_.Text = FormatDateTime(CDate(str_sav), DateFormat.ShortDate)
-        ElseIf IsDate("01/01/" & str_sav) Or IsDate(Replace(str_sav, "?", "1")) Then
-        ElseIf eventSender_.Equals(DateActe) Then
+        If IsDate(saisie) Then
+            champ.Text = FormatDateTime(CDate(saisie), DateFormat.ShortDate)
+        ElseIf IsDate("01/01/" & saisie) Or IsDate(Replace(saisie, "?", "1")) Then
+        ElseIf champ.Equals(DateActe) Then
             TraitErr = True
         End If
         If TraitErr Then
             MsgBox("Impossible de détecter le format de date." & vbNewLine &
             "Veuillez resaisir la date au format JJ/MM/AAAA ou AAAA ou JJ/RRRR/AA.", vbCritical, "Date erronée")
-            eventSender_.Focus()
+            champ.Focus()
         End If
         ' The age check uses the first letter of the file name, past its folder. Person 1 is
         ' checked for every file not starting with "N". Person 2 is also checked when the file

@@ -891,10 +891,10 @@ DossierErreur:
     ''' </summary>
     Friend Sub FichierOuvert(ByVal k As Integer)
         If Accueil.TypeActe.SelectedIndex = -1 Then : Accueil.TypeActe.SelectedIndex = k - 1 : End If
-        Dim KestAcquisitif As Boolean = (k = 1)
-        Dim KestParitif As Boolean = (k = 2)
-        Dim KestDeces As Boolean = (k = 3)
-        Dim KestParitifOuDeces As Boolean = (KestParitif Or KestDeces)
+        Dim estNaissance As Boolean = (k = 1)
+        Dim estMariage As Boolean = (k = 2)
+        Dim estDeces As Boolean = (k = 3)
+        Dim estMariageOuDeces As Boolean = (estMariage Or estDeces)
         With Ecran
             .Cursor = Cursors.WaitCursor
             If Mid(antislash + nomFichier, InStrRev(antislash + nomFichier, antislash) + 2, 2) = "57" And Left(Accueil.TypeActe.SelectedItem.ToString, 3) = "Asc" Then
@@ -905,7 +905,7 @@ DossierErreur:
             Dim numSousFichier As Integer = CInt(Val(TabActes(0).NomTri))
             If numSousFichier < 50 Then : Ecran.ComboTri.SelectedIndex = CInt(numSousFichier / 10) : End If
             ' In kind 2, a non-zero multiple of 10 unticks the table-of-wives print option.
-            If numSousFichier > 0 And numSousFichier Mod 10 = 0 And KestParitif Then
+            If numSousFichier > 0 And numSousFichier Mod 10 = 0 And estMariage Then
                 Ecran.MenuImprTablEp.Text = optionMenuInactive & Mid(Ecran.MenuImprTablEp.Text, 2)
             End If
             .MenuFusion.Enabled = False
@@ -917,8 +917,8 @@ DossierErreur:
             .MenuListe.Enabled = True
             .MenuStats.Enabled = True
             .MenuImprim.Enabled = True
-            .MenuImprTablEp.Visible = KestParitif
-            .MenuImprTablEp.Enabled = KestParitif
+            .MenuImprTablEp.Visible = estMariage
+            .MenuImprTablEp.Enabled = estMariage
             .CadreActe.Visible = True
             .NotesActe.Visible = True
             .CadrePers1.Visible = True
@@ -935,115 +935,115 @@ DossierErreur:
                     .CadrePers1.Text = "Défunt(e)"
                     .CadrePers2.Text = "Dernier conjoint"
             End Select
-            .BoutonDupliquer.Visible = KestAcquisitif
+            .BoutonDupliquer.Visible = estNaissance
             .LabelDateRepu.Text = texteVide
-            .Age1.Visible = KestParitifOuDeces
+            .Age1.Visible = estMariageOuDeces
             .LabelPers1Age.Visible = .Age1.Visible
             .LabelSexe.Visible = .Sexe.Visible
-            .DateNais1.Visible = KestParitifOuDeces
+            .DateNais1.Visible = estMariageOuDeces
             .LabelPers1DatNai.Visible = .DateNais1.Visible
             .LabelDateNaisRepu.Visible = .DateNais1.Visible
-            .Prof1.Visible = KestParitifOuDeces
+            .Prof1.Visible = estMariageOuDeces
             .LabelPers1Prof.Visible = .Prof1.Visible
-            .LieuOri1.Visible = KestParitifOuDeces
+            .LieuOri1.Visible = estMariageOuDeces
             .LabelPers1LieuOri.Visible = .LieuOri1.Visible
-            .LabelNomParents1.Visible = KestParitifOuDeces
-            .LabelPrenParents1.Visible = KestParitifOuDeces
-            .LabelAgeParents1.Visible = KestParitifOuDeces
-            .LabelProfParents1.Visible = KestParitifOuDeces
-            .LabelDateDecesParentsVeuv1.Visible = KestParitifOuDeces
-            .LabelLieuDecesParentsVeuv1.Visible = KestParitifOuDeces
-            .LabelNotesParents1.Visible = KestParitifOuDeces
-            .LabelPere1.Visible = KestParitifOuDeces
-            .NomPere1.Visible = KestParitifOuDeces
-            .PrenPere1.Visible = KestParitifOuDeces
-            .AgePere1.Visible = KestParitifOuDeces
-            .ProfPere1.Visible = KestParitifOuDeces
-            .DateDecesPere1.Visible = KestParitifOuDeces
-            .LieuDecesPere1.Visible = KestParitifOuDeces
-            .NotePere1.Visible = KestParitifOuDeces
-            .CheckPereDecede1.Visible = KestParitifOuDeces
-            .LabelMere1.Visible = KestParitifOuDeces
-            .NomMere1.Visible = KestParitifOuDeces
-            .PrenMere1.Visible = KestParitifOuDeces
-            .AgeMere1.Visible = KestParitifOuDeces
-            .ProfMere1.Visible = KestParitifOuDeces
-            .DateDecesMere1.Visible = KestParitifOuDeces
-            .LieuDecesMere1.Visible = KestParitifOuDeces
-            .NoteMere1.Visible = KestParitifOuDeces
-            .CheckMereDecede1.Visible = KestParitifOuDeces
-            .LabelVeuv1.Visible = KestParitif
-            .NomVeuv1.Visible = KestParitif
-            .PrenVeuv1.Visible = KestParitif
-            .ProfVeuv1.Visible = KestParitif
-            .DateDecesVeuv1.Visible = KestParitif
-            .LieuDecesVeuv1.Visible = KestParitif
-            .NoteVeuv1.Visible = KestParitif
+            .LabelNomParents1.Visible = estMariageOuDeces
+            .LabelPrenParents1.Visible = estMariageOuDeces
+            .LabelAgeParents1.Visible = estMariageOuDeces
+            .LabelProfParents1.Visible = estMariageOuDeces
+            .LabelDateDecesParentsVeuv1.Visible = estMariageOuDeces
+            .LabelLieuDecesParentsVeuv1.Visible = estMariageOuDeces
+            .LabelNotesParents1.Visible = estMariageOuDeces
+            .LabelPere1.Visible = estMariageOuDeces
+            .NomPere1.Visible = estMariageOuDeces
+            .PrenPere1.Visible = estMariageOuDeces
+            .AgePere1.Visible = estMariageOuDeces
+            .ProfPere1.Visible = estMariageOuDeces
+            .DateDecesPere1.Visible = estMariageOuDeces
+            .LieuDecesPere1.Visible = estMariageOuDeces
+            .NotePere1.Visible = estMariageOuDeces
+            .CheckPereDecede1.Visible = estMariageOuDeces
+            .LabelMere1.Visible = estMariageOuDeces
+            .NomMere1.Visible = estMariageOuDeces
+            .PrenMere1.Visible = estMariageOuDeces
+            .AgeMere1.Visible = estMariageOuDeces
+            .ProfMere1.Visible = estMariageOuDeces
+            .DateDecesMere1.Visible = estMariageOuDeces
+            .LieuDecesMere1.Visible = estMariageOuDeces
+            .NoteMere1.Visible = estMariageOuDeces
+            .CheckMereDecede1.Visible = estMariageOuDeces
+            .LabelVeuv1.Visible = estMariage
+            .NomVeuv1.Visible = estMariage
+            .PrenVeuv1.Visible = estMariage
+            .ProfVeuv1.Visible = estMariage
+            .DateDecesVeuv1.Visible = estMariage
+            .LieuDecesVeuv1.Visible = estMariage
+            .NoteVeuv1.Visible = estMariage
             ' In kind 1, person 2 is the father, and the mother fields move left and widen into
             ' the space of the hidden father-2 fields.
-            .LabelPers2Nom.Text = IIf(KestAcquisitif, "Père     NOM", "NOM")
-            .CheckDecede2.Visible = KestAcquisitif Or KestDeces
-            .LabelSexe2.Visible = KestParitifOuDeces
-            .Sexe2.Visible = KestParitifOuDeces
+            .LabelPers2Nom.Text = IIf(estNaissance, "Père     NOM", "NOM")
+            .CheckDecede2.Visible = estNaissance Or estDeces
+            .LabelSexe2.Visible = estMariageOuDeces
+            .Sexe2.Visible = estMariageOuDeces
             .Age2.Visible = True
             .LabelPers2Age.Visible = .Age2.Visible
             .Prof2.Visible = True
             .LabelPers2Prof.Visible = .Prof2.Visible
             .Note2.Visible = True
             .LabelPers2Note.Visible = .Note2.Visible
-            .LabelPers2Note.Text = IIf(KestDeces, "Lien/notes", "Notes")
-            .DateNais2.Visible = KestParitif
+            .LabelPers2Note.Text = IIf(estDeces, "Lien/notes", "Notes")
+            .DateNais2.Visible = estMariage
             .LabelPers2DatNai.Visible = .DateNais2.Visible
             .LabelDateNaisRepu2.Visible = .DateNais2.Visible
             .LieuOri2.Visible = .DateNais2.Visible
             .LabelPers2LieuOri.Visible = .LieuOri2.Visible
             .LabelNomParents2.Visible = True
             .LabelPrenParents2.Visible = True
-            .LabelAgeParents2.Visible = KestAcquisitif Or KestParitif
+            .LabelAgeParents2.Visible = estNaissance Or estMariage
             .LabelProfParents2.Visible = True
-            .LabelDateDecesParentsVeuv2.Visible = KestParitifOuDeces
-            .LabelLieuDecesParentsVeuv2.Visible = KestParitifOuDeces
+            .LabelDateDecesParentsVeuv2.Visible = estMariageOuDeces
+            .LabelLieuDecesParentsVeuv2.Visible = estMariageOuDeces
             .LabelNotesParents2.Visible = True
-            .LabelPere2.Visible = KestParitifOuDeces
-            .LabelPere2.Text = IIf(KestDeces, "Veuvage 1", "Père")
-            .NomPere2.Visible = KestParitifOuDeces
-            .PrenPere2.Visible = KestParitifOuDeces
-            .AgePere2.Visible = KestParitifOuDeces
-            .ProfPere2.Visible = KestParitifOuDeces
-            .DateDecesPere2.Visible = KestParitifOuDeces
-            .LieuDecesPere2.Visible = KestParitifOuDeces
-            .NotePere2.Visible = KestParitifOuDeces
-            .CheckPereDecede2.Visible = KestParitif
+            .LabelPere2.Visible = estMariageOuDeces
+            .LabelPere2.Text = IIf(estDeces, "Veuvage 1", "Père")
+            .NomPere2.Visible = estMariageOuDeces
+            .PrenPere2.Visible = estMariageOuDeces
+            .AgePere2.Visible = estMariageOuDeces
+            .ProfPere2.Visible = estMariageOuDeces
+            .DateDecesPere2.Visible = estMariageOuDeces
+            .LieuDecesPere2.Visible = estMariageOuDeces
+            .NotePere2.Visible = estMariageOuDeces
+            .CheckPereDecede2.Visible = estMariage
             .LabelMere2.Visible = True
-            .LabelMere2.Text = IIf(KestDeces, "Veuvage 2", "Mère")
+            .LabelMere2.Text = IIf(estDeces, "Veuvage 2", "Mère")
             .NomMere2.Visible = True
             .PrenMere2.Visible = True
-            .AgeMere2.Visible = KestAcquisitif Or KestParitif
-            .DateDecesMere2.Visible = KestParitifOuDeces
-            .LieuDecesMere2.Visible = KestParitifOuDeces
+            .AgeMere2.Visible = estNaissance Or estMariage
+            .DateDecesMere2.Visible = estMariageOuDeces
+            .LieuDecesMere2.Visible = estMariageOuDeces
             .ProfMere2.Visible = True
             .NoteMere2.Visible = True
-            .CheckMereDecede2.Visible = KestAcquisitif Or KestParitif
-            .LabelVeuv2.Visible = KestParitifOuDeces
-            .LabelVeuv2.Text = IIf(KestDeces, "Veuvage 3", "Veuvage")
-            .NomVeuv2.Visible = KestParitifOuDeces
-            .PrenVeuv2.Visible = KestParitifOuDeces
-            .DateDecesVeuv2.Visible = KestParitifOuDeces
-            .LieuDecesVeuv2.Visible = KestParitifOuDeces
-            .ProfVeuv2.Visible = KestParitifOuDeces
-            .NoteVeuv2.Visible = KestParitifOuDeces
+            .CheckMereDecede2.Visible = estNaissance Or estMariage
+            .LabelVeuv2.Visible = estMariageOuDeces
+            .LabelVeuv2.Text = IIf(estDeces, "Veuvage 3", "Veuvage")
+            .NomVeuv2.Visible = estMariageOuDeces
+            .PrenVeuv2.Visible = estMariageOuDeces
+            .DateDecesVeuv2.Visible = estMariageOuDeces
+            .LieuDecesVeuv2.Visible = estMariageOuDeces
+            .ProfVeuv2.Visible = estMariageOuDeces
+            .NoteVeuv2.Visible = estMariageOuDeces
             ' In kind 3 the Veuv1 column is hidden, so the father-1 and mother-1 fields widen from
             ' 160 to 244 and the mother column moves right.
-            .NomPere1.Width = IIf(KestDeces, 244, 160)
-            .CheckPereDecede1.Left = IIf(KestDeces, 310, 226)
+            .NomPere1.Width = IIf(estDeces, 244, 160)
+            .CheckPereDecede1.Left = IIf(estDeces, 310, 226)
             .PrenPere1.Width = .NomPere1.Width
             .ProfPere1.Width = .PrenPere1.Width
             .LieuDecesPere1.Width = .PrenPere1.Width
             .NotePere1.Width = .PrenPere1.Width
-            .LabelMere1.Left = IIf(KestDeces, 374, 304)
-            .NomMere1.Left = IIf(KestDeces, 352, 268)
+            .LabelMere1.Left = IIf(estDeces, 374, 304)
+            .NomMere1.Left = IIf(estDeces, 352, 268)
             .NomMere1.Width = .NomPere1.Width
-            .CheckMereDecede1.Left = IIf(KestDeces, 561, 393)
+            .CheckMereDecede1.Left = IIf(estDeces, 561, 393)
             .PrenMere1.Left = .NomMere1.Left
             .PrenMere1.Width = .PrenPere1.Width
             .AgeMere1.Left = .NomMere1.Left
@@ -1054,9 +1054,9 @@ DossierErreur:
             .LieuDecesMere1.Left = .NomMere1.Left
             .NoteMere1.Left = .NomMere1.Left
             .NoteMere1.Width = .PrenMere1.Width
-            .LabelMere2.Left = IIf(KestAcquisitif, 8, 290)
-            .NomMere2.Left = IIf(KestAcquisitif, 157, 268)
-            .NomMere2.Width = IIf(KestAcquisitif, 271, 160)
+            .LabelMere2.Left = IIf(estNaissance, 8, 290)
+            .NomMere2.Left = IIf(estNaissance, 157, 268)
+            .NomMere2.Width = IIf(estNaissance, 271, 160)
             .PrenMere2.Left = .NomMere2.Left
             .PrenMere2.Width = .NomMere2.Width
             .AgeMere2.Left = .NomMere2.Left
@@ -1069,9 +1069,9 @@ DossierErreur:
             .NoteMere2.Left = .NomMere2.Left
             ' In kind 1, NoteMere2 takes the row of the hidden DateDecesMere2, and its label sits
             ' 3 pixels lower.
-            .NoteMere2.Top = IIf(KestAcquisitif, .DateDecesMere2.Top, 368)
+            .NoteMere2.Top = IIf(estNaissance, .DateDecesMere2.Top, 368)
             .NoteMere2.Width = .PrenMere2.Width
-            .NoteMere2.Height = IIf(KestAcquisitif, .Note2.Height, .NotePere2.Height)
+            .NoteMere2.Height = IIf(estNaissance, .Note2.Height, .NotePere2.Height)
             .LabelNotesParents2.Top = .NoteMere2.Top + 3
             .Cursor = Cursors.Default
         End With
@@ -1624,20 +1624,20 @@ pb:
     ''' </summary>
     Friend Function TMAO2ZENRAZO(ByVal source As String, ByVal sortie As String, ByVal notesSimples As Boolean) As Boolean
         Dim pos As Integer = 5
-        Dim dim12p1, p2 As Integer
-        Dim dim36 As Integer
+        Dim nbActes, p2 As Integer
+        Dim finDate As Integer
         Dim typ As Integer
-        Dim Acte36s As String
+        Dim texteConverti As String
         Dim reste As String
         Dim Acte As ActeType
         Dim existeDoublon As Boolean
         texteFichier = System.IO.File.ReadAllText(source, System.Text.Encoding.Default)
         ' The first two characters hold the record count as low plus 256 times high, so codes 3
         ' and 1 give 259.
-        dim12p1 = Asc(Left(texteFichier, 1)) + 256 * Asc(Mid(texteFichier, 2, 1))
+        nbActes = Asc(Left(texteFichier, 1)) + 256 * Asc(Mid(texteFichier, 2, 1))
         ' Each record holds 17 strings, the number of string fields in ActeTMType, so the loop
         ' visits 17 times the record count fields.
-        For boucle = 0 To 17 * dim12p1 - 1
+        For boucle = 0 To 17 * nbActes - 1
             ' At the start of every record, the two characters at pos and pos+1 are dropped before
             ' its first field is handled.
             If boucle Mod 17 = 0 Then : texteFichier = Left(texteFichier, pos - 1) + Mid(texteFichier, pos + 2, 1) + Mid(texteFichier, pos + 3) : End If
@@ -1657,11 +1657,11 @@ pb:
                     If Len(ligne) <> 4 And Asc(Left(ligne, 1)) > 31 Then
                         ' The destination is filled to the source length first, so OemToChar has
                         ' room for the converted text.
-                        Acte36s = StrDup(Len(ligne), vbNullChar)
-                        n = OemToChar(ligne, Acte36s)
+                        texteConverti = StrDup(Len(ligne), vbNullChar)
+                        n = OemToChar(ligne, texteConverti)
                         n = Len(ligne)
                         If pos - n < Len(texteFichier) Then
-                            Mid(texteFichier, pos - n, n) = Acte36s
+                            Mid(texteFichier, pos - n, n) = texteConverti
                         End If
                     End If
                 End If
@@ -1671,16 +1671,16 @@ pb:
         ' follow, each with a one-character length, and they are joined with line breaks.
         n = InStrRev(texteFichier, Chr(27)) + 3
 
-        Acte36s = Mid(texteFichier + StrDup(9, vbNullChar), n)
+        texteConverti = Mid(texteFichier + StrDup(9, vbNullChar), n)
         ' texteFichier now ends with the last record, so the notes are written once, after all
         ' records.
         texteFichier = Left(texteFichier, pos - 1)
         pos = 1
         ligne = texteVide
         For boucle = 1 To 9
-            If pos < Len(Acte36s) Then
-                n = Asc(Mid(Acte36s, pos, 1))
-                ligne = ligne & vbCrLf & Mid(Acte36s, pos + 1, n) : pos = pos + 1 + n
+            If pos < Len(texteConverti) Then
+                n = Asc(Mid(texteConverti, pos, 1))
+                ligne = ligne & vbCrLf & Mid(texteConverti, pos + 1, n) : pos = pos + 1 + n
             Else
                 Exit For
             End If
@@ -1691,12 +1691,12 @@ pb:
         If Left(ligne, 2) = vbCrLf Then : ligne = Mid(ligne, 3) : End If
         If Right(ligne, 2) = vbCrLf Then : ligne = Left(ligne, Len(ligne) - 2) : End If
 
-        Acte36s = StrDup(Len(ligne), vbNullChar)
-        n = OemToChar(ligne, Acte36s)
+        texteConverti = StrDup(Len(ligne), vbNullChar)
+        n = OemToChar(ligne, texteConverti)
         ' Without an output name, the last two characters of the source are replaced, so
         ' "N12345.tm" gives "N12345.TMT".
         If Len(sortie) = 0 Then : sortie = Left(source, Len(source) - 2) & "TMT" : End If
-        System.IO.File.WriteAllText(sortie, texteFichier + Acte36s, System.Text.Encoding.Default)
+        System.IO.File.WriteAllText(sortie, texteFichier + texteConverti, System.Text.Encoding.Default)
 
         ' 1er acte du fichier uniquement
 
@@ -1722,7 +1722,7 @@ pb:
             Acte.Sujet.Nom = Mid(source, InStrRev(antislash + source, antislash) + 2)
             Acte.Sujet.Nom = Left(Acte.Sujet.Nom, Len(Acte.Sujet.Nom) - 3)
         End If
-        Acte.InfoEv = Acte36s
+        Acte.InfoEv = texteConverti
         TabActes.Add(Acte)
 
         ' boucle sur tous les actes du répertoire
@@ -1823,15 +1823,15 @@ pb:
                                 tablo(pos) = Mid(tablo(pos), 2)
                                 If IsNumeric(Left(tablo(pos), 1)) Or Len(Acte.NaisLieu) = 0 And p2 = 1 Or Len(Acte.NaisLieu2) = 0 And p2 = 2 Then
                                     If IsNumeric(Left(tablo(pos), 1)) Then
-                                        dim36 = InStr(tablo(pos) + espace, espace)
-                                        ligne = Left(tablo(pos), dim36 - 1)
+                                        finDate = InStr(tablo(pos) + espace, espace)
+                                        ligne = Left(tablo(pos), finDate - 1)
                                         If IsDate(ligne) Then
                                             Select Case p2
                                                 Case 1 : Acte.NaisDate = ligne
                                                 Case 2 : Acte.NaisDate2 = ligne
                                             End Select
                                         End If
-                                        tablo(pos) = Mid(tablo(pos), dim36 + 1)
+                                        tablo(pos) = Mid(tablo(pos), finDate + 1)
                                     End If
                                     Select Case typ
                                         Case 1
