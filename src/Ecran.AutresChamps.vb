@@ -102,7 +102,7 @@ Partial Friend Class Ecran
         Dim tempcombo As ComboBox = DirectCast(eventSender, ComboBox)
         ' The open drop-down is passed to ComboRoule with False before its text is read.
         If tempcombo.DroppedDown Then ComboRoule(tempcombo, False)
-        If Len(DirectCast(eventSender, ComboBox).Text) > 0 Then
+        If Len(tempcombo.Text) > 0 Then
             AjouteDansListe(Prof1, tempcombo.Text)
             AjouteDansListe(Prof2, tempcombo.Text)
             AjouteDansListe(ProfPere1, tempcombo.Text)
@@ -224,7 +224,7 @@ Partial Friend Class Ecran
 
         Dim tempcombo As ComboBox = DirectCast(sender, ComboBox)
         If tempcombo.DroppedDown Then ComboRoule(tempcombo, False)
-        If Len(DirectCast(sender, ComboBox).Text) > 0 Then
+        If Len(tempcombo.Text) > 0 Then
             AjouteDansListe(LienTem1, tempcombo.Text)
             AjouteDansListe(LienTem2, tempcombo.Text)
             AjouteDansListe(LienTem3, tempcombo.Text)

@@ -78,7 +78,6 @@ Partial Friend Class Ecran
     End Sub
 
     Private Sub Ecran_KeyPress(ByVal eventSender As Object, ByVal eventArgs As KeyPressEventArgs) Handles Me.KeyPress
-        Dim sender As String = eventSender.ToString
         Dim dansNote As Boolean
         ' Fields whose name begins with "Note" keep Enter; in any other field, or when no field is
         ' recorded, Enter becomes Tab and moves to the next field, and is not typed.

@@ -52,7 +52,7 @@ Partial Friend Class Ecran
                                 boucle = 1
                                 Dim a As ActeType
                                 While boucle < TabActes.Count
-                                    a = CType(TabActes(boucle), ActeType)
+                                    a = TabActes(boucle)
                                     ObjStreamWriter.WriteLine(DateTexte(a.Dat, False) & vbTab &
                                       a.DateRepu & vbTab &
                                       a.Sujet.Nom & vbTab &
@@ -256,18 +256,18 @@ Partial Friend Class Ecran
     Private Sub MenuInfos_Click(sender As Object, e As EventArgs) Handles MenuInfos.Click
         Dim a As ActeType = New ActeType, an1 As Integer, an2 As Integer, i As Integer
         If sender Is MenuOuvrir Or sender Is MenuEnreg Or sender Is MenuInfos OrElse (modifFichier AndAlso EnregistrerActe()) Then
-            a = CType(TabActes(0), ActeType)
+            a = TabActes(0)
             a.Annee = CType(TabActes.Count - 1, Short)
             a.Dat = Today
-            an1 = CType(TabActes(TabActes.Count - 1), ActeType).Annee
-            an2 = CType(TabActes(TabActes.Count - 1), ActeType).Annee
+            an1 = TabActes(TabActes.Count - 1).Annee
+            an2 = TabActes(TabActes.Count - 1).Annee
             i = 1
             While i < TabActes.Count
-                If CType(TabActes(i), ActeType).Annee < an1 Then
-                    an1 = CType(TabActes(i), ActeType).Annee
+                If TabActes(i).Annee < an1 Then
+                    an1 = TabActes(i).Annee
                 End If
-                If CType(TabActes(i), ActeType).Annee > an2 Then
-                    an2 = CType(TabActes(i), ActeType).Annee
+                If TabActes(i).Annee > an2 Then
+                    an2 = TabActes(i).Annee
                 End If
                 i += 1
             End While
@@ -325,31 +325,31 @@ Partial Friend Class Ecran
                     Case 0
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(CType(CType(TabActes(boucle), ActeType).NomTri & espace & CType(TabActes(boucle), ActeType).Sujet.Prenoms & espace & Format(CType(TabActes(boucle), ActeType).Dat, formatDateCourteEnvers) & Format(boucle, "00000"), String))
+                            .Items.Add(TabActes(boucle).NomTri & espace & TabActes(boucle).Sujet.Prenoms & espace & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
                             boucle += 1
                         Loop
                     Case 1
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(CType(CType(TabActes(boucle), ActeType).NomTri & Format(CType(TabActes(boucle), ActeType).Dat, formatDateCourteEnvers) & Format(boucle, "00000"), String))
+                            .Items.Add(TabActes(boucle).NomTri & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
                             boucle += 1
                         Loop
                     Case 2
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(CType(CType(TabActes(boucle), ActeType).NomTri2 & espace & CType(TabActes(boucle), ActeType).Sujet2.Prenoms & espace & Format(CType(TabActes(boucle), ActeType).Dat, formatDateCourteEnvers) & Format(boucle, "00000"), String))
+                            .Items.Add(TabActes(boucle).NomTri2 & espace & TabActes(boucle).Sujet2.Prenoms & espace & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
                             boucle += 1
                         Loop
                     Case 3
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(CType(CType(TabActes(boucle), ActeType).NomTri2 & Format(CType(TabActes(boucle), ActeType).Dat, formatDateCourteEnvers) & Format(boucle, "00000"), String))
+                            .Items.Add(TabActes(boucle).NomTri2 & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
                             boucle += 1
                         Loop
                     Case 4
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(CType(Format(CType(TabActes(boucle), ActeType).Dat, formatDateCourteEnvers) & Format(boucle, "00000"), String))
+                            .Items.Add(Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
                             boucle += 1
                         Loop
                 End Select
@@ -365,10 +365,10 @@ Partial Friend Class Ecran
                 boucle = 0
                 Do While boucle < .Items.Count
                     n = CInt(Val(Strings.Right(.Items(boucle).ToString, 5)))
-                    .Items.Item(boucle) = CStr(LSet(CType(TabActes(n), ActeType).Sujet.Nom & espace & CType(TabActes(n), ActeType).Sujet.Prenoms, 25) & espace &
-                                              LSet(CType(TabActes(n), ActeType).Sujet2.Nom & espace & CType(TabActes(n), ActeType).Sujet2.Prenoms, 25) & espace &
-                                              RSet(DateTexte(CType(TabActes(n), ActeType).Dat, True), 10) & "   " & "A" & Format(boucle + 1, "00000"))
-                    TabActes.Add(CType(TabActes(n), ActeType))
+                    .Items.Item(boucle) = LSet(TabActes(n).Sujet.Nom & espace & TabActes(n).Sujet.Prenoms, 25) & espace &
+                                              LSet(TabActes(n).Sujet2.Nom & espace & TabActes(n).Sujet2.Prenoms, 25) & espace &
+                                              RSet(DateTexte(TabActes(n).Dat, True), 10) & "   " & "A" & Format(boucle + 1, "00000")
+                    TabActes.Add(TabActes(n))
                     If n = Val(NumAct.Text) Then .SelectedIndex = boucle
                     boucle += 1
                 Loop

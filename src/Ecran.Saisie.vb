@@ -44,14 +44,13 @@ Partial Friend Class Ecran
         If EnregistrerActe() = True Or eventSender.Equals(MenuNouveau) Then
             ' A record is added only when the current first names and the last stored record's
             ' first names are both filled, so an empty record is not followed by another.
-            If eventSender.Equals(MenuNouveau) Or (Prenoms1.Text.Length > 0 And TabActes.Count > 0 AndAlso TabActes(TabActes.Count - 1).Sujet.Prenoms.ToString.Length > 0) Then
+            If eventSender.Equals(MenuNouveau) Or (Prenoms1.Text.Length > 0 And TabActes.Count > 0 AndAlso TabActes(TabActes.Count - 1).Sujet.Prenoms.Length > 0) Then
                 ' Saves the file automatically when the record number ends in 0, which is every
                 ' tenth record, unless the entry comes from MenuNouveau.
                 If Microsoft.VisualBasic.Right(NumAct.Text, 1) = texteZero And EnregAutoEnabled() And Not eventSender.Equals(MenuNouveau) Then
                     MenuEnreg_Click(MenuEnreg, New EventArgs())
                 End If
-                Dim ActeTemp As New ActeType With {.DateCree = Today}
-                TabActes.Add(ActeTemp)
+                TabActes.Add(New ActeType With {.DateCree = Today})
                 ' BoutonVaDernier's text holds the last record number. Tag keeps the shown number
                 ' so NumAct_TextChanged can go back to it.
                 BoutonVaDernier.Text = Val(BoutonVaDernier.Text) + 1

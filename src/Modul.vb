@@ -491,7 +491,7 @@ Module Modul
     ''' </summary>
     Friend Sub ComboRoule(ByRef combox As ComboBox, ByVal deroule As Boolean)
         On Error GoTo finCombo
-        Dim num As Integer = SendMessage(combox.Handle.ToInt32, &H14F, CInt(deroule), 0)
+        SendMessage(combox.Handle.ToInt32, &H14F, CInt(deroule), 0)
 finCombo:
         If deroule Then
             combox.Text = Left(combox.Text, 2)
@@ -675,7 +675,6 @@ DossierErreur:
                     Else
                         Temp.Dat = DateIncomplete(.DateActe.Text)
                     End If
-                    Temp.Lieu = texteVide
                     Temp.InfoEv = .NotesActe.Text
                     Temp.Lieu = .LieuActe.Text
                     Temp.SousLieu = .SousLieuActe.Text
@@ -1658,7 +1657,7 @@ pb:
                         ' The destination is filled to the source length first, so OemToChar has
                         ' room for the converted text.
                         texteConverti = StrDup(Len(ligne), vbNullChar)
-                        n = OemToChar(ligne, texteConverti)
+                        OemToChar(ligne, texteConverti)
                         n = Len(ligne)
                         If pos - n < Len(texteFichier) Then
                             Mid(texteFichier, pos - n, n) = texteConverti
@@ -1692,7 +1691,7 @@ pb:
         If Right(ligne, 2) = vbCrLf Then : ligne = Left(ligne, Len(ligne) - 2) : End If
 
         texteConverti = StrDup(Len(ligne), vbNullChar)
-        n = OemToChar(ligne, texteConverti)
+        OemToChar(ligne, texteConverti)
         ' Without an output name, the last two characters of the source are replaced, so
         ' "N12345.tm" gives "N12345.TMT".
         If Len(sortie) = 0 Then : sortie = Left(source, Len(source) - 2) & "TMT" : End If
