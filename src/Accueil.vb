@@ -107,7 +107,7 @@ Friend Class Accueil
         ' commune (or, for a member's ascendance, of the member number after it) already match the
         ' code in the current file name. That code starts two characters after the last backslash,
         ' past the type letter. For example, "\BA12345.tmt" yields "12345".
-        NouveauFichier = (TypeActe.SelectedIndex <> 6 And Len(Commune.Text & NumAdh.Text) > 0 And Strings.Right(Commune.Text & NumAdh.Text, 5) <> Mid$(nomFichier, InStrRev(nomFichier, antislash, , CompareMethod.Text) + 2, 5))
+        NouveauFichier = (TypeActe.SelectedIndex <> 6 And Len(Commune.Text & NumAdh.Text) > 0 And Strings.Right(Commune.Text & NumAdh.Text, lgNum) <> Mid$(nomFichier, InStrRev(nomFichier, antislash, , CompareMethod.Text) + 2, lgNum))
         If NouveauFichier Then
             nomFichier = Dossier(nomFichier)
         End If
@@ -144,7 +144,7 @@ Friend Class Accueil
             If Len(NumAdh.Text) > 0 Then
                 If NouveauFichier Then
                     ' The member number is padded to five digits, so "42" gives "A00042".
-                    nomFichier = nomFichier & "A" & Format(Val(NumAdh.Text), "00000")
+                    nomFichier = nomFichier & "A" & Format(Val(NumAdh.Text), maskNum)
                 End If
                 nouvActe.Sujet.Prenoms = TypeActe.Items(TypeActe.SelectedIndex).ToString
             Else
@@ -183,7 +183,7 @@ Friend Class Accueil
         Ecran.SousLieuActe.Items.Add("")
         ' The backslash prefix makes sure one is always found. The five characters after it and
         ' the type letter are the town code.
-        codeCommune = Mid$(antislash & nomFichier, InStrRev(antislash & nomFichier, antislash, , CompareMethod.Text) + 2, 5)
+        codeCommune = Mid$(antislash & nomFichier, InStrRev(antislash & nomFichier, antislash, , CompareMethod.Text) + 2, lgNum)
         For Each ligne In Commune.Items
             ' Only items whose last nine characters contain that code are kept as sub-localities.
             If InStr(Strings.Right(ligne, 9), codeCommune, CompareMethod.Text) > 0 Then
@@ -193,8 +193,8 @@ Friend Class Accueil
         If lieuDit IsNot Nothing Then
             For Each ligne In lieuDit
                 ' Each lieuDit line reads "code<Tab>name". Empty lines are skipped.
-                If Len(ligne) > 0 AndAlso Strings.Left(ligne, InStr(ligne, Chr(9), CompareMethod.Text) - 1) = codeCommune Then
-                    Ecran.SousLieuActe.Items.Add(Mid$(ligne, InStr(ligne, Chr(9), CompareMethod.Text) + 1))
+                If Len(ligne) > 0 AndAlso Strings.Left(ligne, InStr(ligne, vbTab, CompareMethod.Text) - 1) = codeCommune Then
+                    Ecran.SousLieuActe.Items.Add(Mid$(ligne, InStr(ligne, vbTab, CompareMethod.Text) + 1))
                 End If
             Next
         End If

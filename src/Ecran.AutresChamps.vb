@@ -45,7 +45,7 @@ Partial Friend Class Ecran
         keyAscii = Asc(UCase(Chr(keyAscii)))
 
 
-        If Not keyAscii = 70 And Not keyAscii = 77 And Not keyAscii = 8 Then
+        If Not keyAscii = Keys.F And Not keyAscii = Keys.M And Not keyAscii = Keys.Back Then
             keyAscii = 0
         End If
 
@@ -157,9 +157,9 @@ Partial Friend Class Ecran
         NoteVeuv1.KeyPress, NoteVeuv2.KeyPress, Note2.KeyPress, NoteMere2.KeyPress, NotePere2.KeyPress,
         NoteMere1.KeyPress, NotePere1.KeyPress, NotesActe.KeyPress
 
-        ' The plusFeu key is stored as Chr(134). Every key press, control keys included, marks the
+        ' The plusFeu key is stored as croixFeu. Every key press, control keys included, marks the
         ' record modified.
-        If e.KeyChar = plusFeu Then e.KeyChar = Chr(134)
+        If e.KeyChar = plusFeu Then e.KeyChar = croixFeu
         modifFiche = True
         If MenuFusion.Enabled = True Then
             MenuFusion.Enabled = False
@@ -209,7 +209,7 @@ Partial Friend Class Ecran
         LienTem3.KeyPress, LienTem2.KeyPress, LienTem1.KeyPress
 
         ' This is the same plusFeu substitution as in the note boxes.
-        If e.KeyChar = plusFeu Then e.KeyChar = Chr(134)
+        If e.KeyChar = plusFeu Then e.KeyChar = croixFeu
         modifFiche = True
         If MenuFusion.Enabled = True Then
             MenuFusion.Enabled = False

@@ -17,9 +17,7 @@ Partial Friend Class Ecran
                     If EnregAutoEnabled() Then
                         reponse = MsgBoxResult.Yes
                     Else
-                        ' OkCancel (1) plus AbortRetryIgnore (2) gives style 3, which is
-                        ' YesNoCancel, so the answer is Yes, No or Cancel as tested below.
-                        reponse = MsgBox("Vous n'avez pas enregistré les modifications. Voulez-vous enregistrer le fichier ?", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, "Sauvegarder et quitter ?")
+                        reponse = MsgBox("Vous n'avez pas enregistré les modifications. Voulez-vous enregistrer le fichier ?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "Sauvegarder et quitter ?")
                     End If
                 Else
                     reponse = MsgBoxResult.No
@@ -84,7 +82,7 @@ Partial Friend Class Ecran
         If curseurdans IsNot Nothing Then dansNote = (Strings.Left(curseurdans.Name, 4) = "Note")
         keyAscii = Asc(eventArgs.KeyChar)
 
-        If keyAscii = 13 Then
+        If keyAscii = Keys.Enter Then
             If curseurdans Is Nothing OrElse Not dansNote Then
                 SendKeys.SendWait("{TAB}")
                 keyAscii = 0

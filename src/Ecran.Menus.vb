@@ -325,31 +325,31 @@ Partial Friend Class Ecran
                     Case 0
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(TabActes(boucle).NomTri & espace & TabActes(boucle).Sujet.Prenoms & espace & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
+                            .Items.Add(TabActes(boucle).NomTri & espace & TabActes(boucle).Sujet.Prenoms & espace & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, maskNum))
                             boucle += 1
                         Loop
                     Case 1
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(TabActes(boucle).NomTri & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
+                            .Items.Add(TabActes(boucle).NomTri & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, maskNum))
                             boucle += 1
                         Loop
                     Case 2
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(TabActes(boucle).NomTri2 & espace & TabActes(boucle).Sujet2.Prenoms & espace & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
+                            .Items.Add(TabActes(boucle).NomTri2 & espace & TabActes(boucle).Sujet2.Prenoms & espace & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, maskNum))
                             boucle += 1
                         Loop
                     Case 3
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(TabActes(boucle).NomTri2 & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
+                            .Items.Add(TabActes(boucle).NomTri2 & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, maskNum))
                             boucle += 1
                         Loop
                     Case 4
                         boucle = 1
                         Do While boucle < TabActes.Count
-                            .Items.Add(Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
+                            .Items.Add(Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, maskNum))
                             boucle += 1
                         Loop
                 End Select
@@ -364,10 +364,10 @@ Partial Friend Class Ecran
                 .Sorted = False
                 boucle = 0
                 Do While boucle < .Items.Count
-                    n = CInt(Val(Strings.Right(.Items(boucle).ToString, 5)))
+                    n = CInt(Val(Strings.Right(.Items(boucle).ToString, lgNum)))
                     .Items.Item(boucle) = LSet(TabActes(n).Sujet.Nom & espace & TabActes(n).Sujet.Prenoms, 25) & espace &
                                               LSet(TabActes(n).Sujet2.Nom & espace & TabActes(n).Sujet2.Prenoms, 25) & espace &
-                                              RSet(DateTexte(TabActes(n).Dat, True), 10) & "   " & "A" & Format(boucle + 1, "00000")
+                                              RSet(DateTexte(TabActes(n).Dat, True), 10) & "   " & "A" & Format(boucle + 1, maskNum)
                     TabActes.Add(TabActes(n))
                     If n = Val(NumAct.Text) Then .SelectedIndex = boucle
                     boucle += 1

@@ -163,7 +163,7 @@ Partial Friend Class Ecran
                 End If
             ' "-", "." and "/" are all typed as "/".
             Case 45 To 47 '          -./
-                keyAscii = 47
+                keyAscii = Asc(slash)
             Case Else
                 keyAscii = 0
         End Select
@@ -292,7 +292,7 @@ Partial Friend Class Ecran
         ' The list drops down when the text reaches exactly two characters. keyAscii still holds
         ' the last key pressed, so it does not drop down after a backspace.
         If Len(combo.Text) = 2 Then
-            If Not combo.DroppedDown And Not keyAscii = 8 Then ComboRoule(combo, True)
+            If Not combo.DroppedDown And Not keyAscii = Keys.Back Then ComboRoule(combo, True)
         End If
         modifFiche = True
         If MenuFusion.Enabled Then MenuFusion.Enabled = False
@@ -408,8 +408,8 @@ Partial Friend Class Ecran
                     ligne = ChangeCasse(combo.Text, 1, keyAscii, texteVide)
                 End If
             Case 43
-                ' "+" is replaced by character 134 when the field already has text.
-                If Len(combo.Text) > 0 Then keyAscii = 134
+                ' "+" is replaced by croixFeu when the field already has text.
+                If Len(combo.Text) > 0 Then keyAscii = Asc(croixFeu)
             Case Else
                 keyAscii = 0
         End Select

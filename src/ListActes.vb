@@ -38,7 +38,7 @@ Friend Class ListActes
         If Liste.SelectedIndex >= 0 Then
             ' The record number is the item's last 5 characters, so "… 00042" gives 42.
             ' Non-numeric text gives 0.
-            ChargeActe(CInt(Val(Strings.Right(Liste.Items(Liste.SelectedIndex).ToString, 5))))
+            ChargeActe(CInt(Val(Strings.Right(Liste.Items(Liste.SelectedIndex).ToString, lgNum))))
             Me.Close()
         End If
 

@@ -1710,7 +1710,7 @@ pb:
             Acte.Sujet.Nom = UCase(Left(Acte.Sujet.Nom, InStr(Acte.Sujet.Nom, point) - 1))
             ligne = Mid(Acte.Sujet.Nom, 2)
             For boucle = 0 To Accueil.Commune.Items.Count - 1
-                If Right(Accueil.Commune.Items.Item(boucle).ToString, 5) = ligne Then
+                If Right(Accueil.Commune.Items.Item(boucle).ToString, lgNum) = ligne Then
                     Acte.Sujet.Prenoms = Left(Accueil.Commune.Items.Item(boucle).ToString, Len(Accueil.Commune.Items.Item(boucle).ToString) - 6)
                     Exit For
                 End If

@@ -30,9 +30,8 @@ Friend Class RechRemp
         Dim option_corresp As Integer ' 1 pour texte  2 pour mot complet
         If OptionCorrespTexte.Checked Then option_corresp = 1
         If OptionCorrespTout.Checked Then option_corresp = 2
-        ' CompareMethod.Binary is 0 (case-sensitive) and CompareMethod.Text is 1. A checked box
-        ' therefore means a case-sensitive search.
-        Dim option_casse As CompareMethod = IIf(OptionRespCasse.Checked, 0, 1) ' 0 pour casse, 1 sinon
+        ' A checked box means a case-sensitive search.
+        Dim option_casse As CompareMethod = IIf(OptionRespCasse.Checked, CompareMethod.Binary, CompareMethod.Text)
         Dim correspPhon As Boolean = OptionCorrespPhon.Checked
 
         Dim option_parcoursNom As Boolean = OptionNom.Checked
@@ -193,7 +192,7 @@ Friend Class RechRemp
                     ' a five-digit index. The second pass below reads the index back from the key
                     ' and replaces the key with display text.
                     .Items.Add(TabActes(boucle).NomTri & TabActes(boucle).Sujet.Prenoms _
-                    & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, "00000"))
+                    & Format(TabActes(boucle).Dat, formatDateCourteEnvers) & Format(boucle, maskNum))
                 End If
             Next
             ' max is taken once. The items are rewritten in place and never added or removed here,
@@ -204,17 +203,17 @@ Friend Class RechRemp
             .Sorted = False
             boucle = 0
             Do While boucle <= max
-                ' The last five characters of each key are the record index written by
-                ' Format(boucle, "00000"). This holds only while indices stay below 100000: index
-                ' 123456 formats as "123456", and Right(…, 5) reads back 23456.
-                n = Val(Strings.Right(.Items.Item(boucle).ToString, 5))
+                ' The last lgNum characters of each key are the record index written by
+                ' Format(boucle, maskNum). This holds only while indices stay below 100000: index
+                ' 123456 formats as "123456", and Right(…, lgNum) reads back 23456.
+                n = Val(Strings.Right(.Items.Item(boucle).ToString, lgNum))
                 ' LSet pads or cuts each name to 25 characters and RSet right-aligns the date in
                 ' 10, so the columns line up in the list. The date uses formatDateCourte when its
                 ' hour is 0, and texte4y otherwise.
                 .Items(boucle) = LSet(TabActes(n).Sujet.Nom & espace & TabActes(n).Sujet.Prenoms, 25) _
                 & espace & LSet(TabActes(n).Sujet2.Nom & espace & TabActes(n).Sujet2.Prenoms, 25) & espace _
                 & RSet(Format(TabActes(n).Dat, IIf(Hour(TabActes(n).Dat) = 0, formatDateCourte, texte4y)), 10) _
-                & "   A" & Format(n, "00000")
+                & "   A" & Format(n, maskNum)
                 boucle += 1
             Loop
             .EndUpdate()
@@ -236,7 +235,7 @@ Friend Class RechRemp
     Private Sub BoutonRemplacer_Click(sender As Object, e As EventArgs) Handles BoutonRemplacer.Click
 
         ' Same mapping as in the search: checked gives Binary and a case-sensitive Replace.
-        Dim option_casse As CompareMethod = IIf(OptionRespCasse.Checked, 0, 1) ' 0 pour casse, 1 sinon
+        Dim option_casse As CompareMethod = IIf(OptionRespCasse.Checked, CompareMethod.Binary, CompareMethod.Text)
         Dim correspPhon As Boolean = OptionCorrespPhon.Checked
         Dim option_parcoursNom As Boolean = OptionNom.Checked
         Dim option_parcoursPrenom As Boolean = OptionPrenom.Checked
