@@ -86,7 +86,6 @@ Partial Friend Class Ecran
             If curseurdans Is Nothing OrElse Not dansNote Then
                 SendKeys.SendWait("{TAB}")
                 keyAscii = 0
-            ElseIf dansNote And curseurdans IsNot Nothing Then
             End If
         End If
 

@@ -98,8 +98,6 @@ Partial Friend Class Ecran
                 keyAscii = 0
         End Select
         e.KeyChar = Chr(keyAscii)
-        If keyAscii > 0 Then
-        End If
     End Sub
 
     Private Sub NumAct_TextChanged(sender As Object, e As EventArgs) Handles NumAct.TextChanged

@@ -18,10 +18,6 @@ Partial Friend Class Ecran
     Friend WithEvents LienTem4 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboTri As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents NotesActe As System.Windows.Forms.TextBox
-    ''' <summary>
-    ''' These are plain CheckBox fields. Checked starts as False unless the form sets it, so each
-    ''' parent starts out marked as not deceased.
-    ''' </summary>
     Friend WithEvents CheckMereDecede1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckPereDecede1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckMereDecede2 As System.Windows.Forms.CheckBox
@@ -46,10 +42,6 @@ Partial Friend Class Ecran
     Friend WithEvents SousLieuActe As System.Windows.Forms.ComboBox
     Friend WithEvents DateDecesMere1 As System.Windows.Forms.TextBox
     Friend WithEvents DateDecesPere1 As System.Windows.Forms.TextBox
-    ''' <summary>
-    ''' These fields use short type names like Label and TextBox instead of fully qualified ones.
-    ''' They compile only while System.Windows.Forms is imported at file or project level.
-    ''' </summary>
     Friend WithEvents LabelSexe2 As Label
     Friend WithEvents Sexe2 As TextBox
     Friend WithEvents DateDecesMere2 As TextBox
@@ -59,16 +51,9 @@ Partial Friend Class Ecran
     Friend WithEvents LieuDecesMere2 As ComboBox
     Friend WithEvents LieuDecesPere2 As ComboBox
     Friend WithEvents LabelLieuDecesParentsVeuv2 As Label
-    ''' <summary>
-    ''' MenuImprTablEp is a separate menu item from MenuImprim. Each one carries its own Click
-    ''' handler.
-    ''' </summary>
     Friend WithEvents MenuImprTablEp As ToolStripMenuItem
     Friend WithEvents SourceActe As ComboBox
 
-    ''' <summary>
-    ''' An Integer field starts at 0 until code assigns it.
-    ''' </summary>
     Friend keyAscii As Integer
     ''' <summary>
     ''' These four strings start as Nothing, not "". VB's = and &lt;&gt; operators treat Nothing as

@@ -290,8 +290,6 @@ Module Modul
                 ' Accueil.Source, must hold the same items in the same order.
                 If Len(.LieuActe.Text) = 0 Then : .LieuActe.SelectedIndex = Accueil.Commune.SelectedIndex : End If
                 .SousLieuActe.Text = TabActes(n).SousLieu
-                If Len(.SousLieuActe.Text) = 0 Then
-                End If
                 .SourceActe.Text = TabActes(n).Source
                 If Len(.SourceActe.Text) = 0 Then : .SourceActe.SelectedIndex = Accueil.Source.SelectedIndex : End If
                 .CleUnique.Text = TabActes(n).CleUnique

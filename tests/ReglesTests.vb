@@ -1,4 +1,4 @@
-''' <summary>The rules the jobs rest on: dates, names and case, file names, age and date coherence.</summary>
+''' <summary>The rules of entry: dates, names and case, file names, age and date coherence.</summary>
 Public Class ReglesTests
 
     <Fact>

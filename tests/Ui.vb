@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Runs the program's forms on one thread of their own, with its message loop, and answers the
-''' dialogs that a job opens, in the order the test gives. The dialogs answered are kept in Vus.
+''' dialogs that the program opens, in the order the test gives. The dialogs answered are kept in Vus.
 ''' </summary>
 Friend Module Ui
 
